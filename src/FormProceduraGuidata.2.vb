@@ -337,6 +337,21 @@ Partial Public Class FormProceduraGuidata
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shows the chosen model beside the program's name in the window's title.
+    ''' </summary>
+    Private Sub customDevice()
+        If device = 0 Then
+            Me.Text = My.Application.Info.ProductName + " - " + My.Resources.rpInfoTipoModuloT121
+        ElseIf device = 1 Then
+            Me.Text = My.Application.Info.ProductName + " - " + My.Resources.rpInfoTipoModuloT120
+        ElseIf device = 2 Then
+            Me.Text = My.Application.Info.ProductName + " - " + My.Resources.rpInfoTipoModuloK120
+        Else
+            Me.Text = My.Application.Info.ProductName + " - " + My.Resources.rpInfoTipoModuloK121
+        End If
+    End Sub
+
     Private Sub setStatoOffline()
         If device = 0 Then
             txtStato.Text = My.Resources.StOffline + " " + My.Resources.rpInfoTipoModuloT121

@@ -78,7 +78,7 @@ Partial Public Class FormProceduraGuidata
             Dim t As New ArrayList
             Dim t2 As New ArrayList
             For i = 0 To sen.Length - 1
-                valstr = INI_LEGGI(inifile, sezSensori, sen(i), "")
+                valstr = INI_LEGGI(inifile, sezSensoriK121, sen(i), "")
                 val = CInt(valstr)
                 sensorsValueK121(i) = val
                 t.Add(val)
@@ -139,6 +139,20 @@ Partial Public Class FormProceduraGuidata
             xf = smins
             txtInizioScala.Text = String.Format("{0:0.0}", xs)
             txtFondoScala.Text = String.Format("{0:0.0}", xf)
+        End If
+    End Sub
+
+    Private Sub checkScalaStato19()
+        Dim smaxs As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_typeK121.SelectedItem), keyScaleMin, "")))
+        Dim smins As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_typeK121.SelectedItem), keyScaleMax, "")))
+
+        Dim xs As Double = CDbl(txtInizioScalaK121.Text)
+        Dim xf As Double = CDbl(txtFondoScalaK121.Text)
+        If xs < smaxs Or xs > smins Or xf < smaxs Or xf > smins Then
+            xs = smaxs
+            xf = smins
+            txtInizioScalaK121.Text = String.Format("{0:0.0}", xs)
+            txtFondoScalaK121.Text = String.Format("{0:0.0}", xf)
         End If
     End Sub
 

@@ -486,6 +486,253 @@ Partial Public Class FormProceduraGuidata
 
 #End Region
 
+#Region "TEST K121"
+
+    ''' <summary>
+    ''' rcvTest for the K121 test page.
+    ''' </summary>
+    Private Function rcvTestK121() As Boolean
+        'OPEN Sariale
+        Try
+            If mCom.Serial_isOpen = True Then mCom.Serial_Close()
+            mCom.Serial_Open(CStr(cmbModbusCom.SelectedItem), 9600, Parity.None, 8, StopBits.One, 300, Handshake.None)
+            mRtu.Modbus_setSerial(mCom)
+            mRtu.nRetry = 3
+            mRtu.Address = 1
+            mRtu.Timeout = 300
+            Dim buff() As Integer = New Integer() {}
+            buff = mRtu.Read_Holding_Registers(273, 1)
+            pBarTestK121.Value = 10
+            If buff.Length = 0 Then
+                endRcvTest()
+                Return False
+            End If
+            Dim bTemp() As Integer = New Integer() {}
+            bTemp = mRtu.Read_Holding_Registers(47, 1)
+            pBarTestK121.Value = 30
+            If bTemp.Length = 0 Then
+                endRcvTest()
+                Return False
+            End If
+            Dim analog_buff() As Integer = New Integer() {}
+            analog_buff = mRtu.Read_Holding_Registers(22, 6)
+            pBarTestK121.Value = 50
+            If analog_buff.Length = 0 Then
+                endRcvTest()
+                Return False
+            End If
+            Dim reg_buff() As Integer = New Integer() {}
+            reg_buff = mRtu.Read_Holding_Registers(256, 6)
+            pBarTestK121.Value = 60
+            If reg_buff.Length = 0 Then
+                endRcvTest()
+                Return False
+            End If
+
+            lblTestSensoreK121.Text = Label7.Text + " : " + Inpt_typeK121.Items(getCmbIndexSensoreK121(buff(0) Mod 256))
+            lblTestUscitaK121.Text = Label16.Text + " : " + cmbOutInvK121.Items((reg_buff(2) And &H400) \ &H400)
+            lblTestFiltroK121.Text = Label20.Text + " : " + cmbFilterK121.Items(reg_buff(3))
+
+            lblTestNfiliK121.Visible = False
+
+            Dim tempTS As Integer = buff(0) Mod 256
+            buff(0) = buff(0) \ 256
+
+            If oldts <> tempTS Then
+                'Test Temperatura o Resistnza
+                rtdohm = CInt(clsINI.INI_LEGGI(inifile, CStr(Inpt_typeK121.Items(getCmbIndexSensoreK121(tempTS))), keySensorOhm, "0"))
+                oldts = tempTS
+
+                If buff(0) = 1 Or buff(0) = 2 Then
+
+                    cmbTestTempUnitK121.Items.Clear()
+                    If rtdohm = 0 Then
+                        cmbTestTempUnitK121.Items.Add("°C")
+                        cmbTestTempUnitK121.Items.Add("°F")
+                        cmbTestTempUnitK121.SelectedIndex = 0
+                    Else
+                        cmbTestTempUnitK121.Items.Add("ohm")
+                        cmbTestTempUnitK121.SelectedIndex = 0
+                    End If
+                ElseIf buff(0) = 3 Then
+
+                    cmbTestTempUnitK121.Items.Clear()
+                    cmbTestTempUnitK121.Items.Add("°C")
+                    cmbTestTempUnitK121.Items.Add("°F")
+                    cmbTestTempUnitK121.SelectedIndex = 0
+                End If
+            End If
+
+            If buff(0) = 1 Or buff(0) = 2 Then
+                If cmbTestTempUnitK121.SelectedIndex = 0 Or rtdohm <> 0 Then
+                    txtValMisK121.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala inifure misura
+                    lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0)) / 10) + cmbTestTempUnitK121.SelectedItem
+                    lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1)) / 10) + cmbTestTempUnitK121.SelectedItem
+                Else
+                    txtValMisK121.Text = String.Format("{0:0.0}", toF(getFloat(analog_buff, 0))) ' scala inifure misura
+                    lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toF(toInt(reg_buff(0)) / 10)) + cmbTestTempUnitK121.SelectedItem
+                    lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toF(toInt(reg_buff(1)) / 10)) + cmbTestTempUnitK121.SelectedItem
+                End If
+
+                lblValMisK121.Text = cmbTestTempUnitK121.SelectedItem
+
+
+                txtCJCK121.Visible = False
+                lblCJCtestK121.Visible = False
+                lblCJCUnitK121.Visible = False
+                cmbTestTempUnitK121.Visible = True
+
+                lblTestNfiliK121.Visible = True
+                Dim cjcvalue As Single = getFloat(reg_buff, 4)
+                If (reg_buff(2) And &H100) <> 0 Then
+                    If cjcvalue = 0.0 Then
+                        lblTestNfiliK121.Text = lblNfiliK121.Text + " : " + My.Resources.nfili4
+                    Else
+                        lblTestNfiliK121.Text = lblNfiliK121.Text + " : " + My.Resources.nfili2
+                    End If
+                Else
+                    lblTestNfiliK121.Text = lblNfiliK121.Text + " : " + My.Resources.nfili3
+                End If
+
+            ElseIf buff(0) = 3 Then
+
+                If cmbTestTempUnitK121.SelectedIndex = 0 Then
+                    txtValMisK121.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
+                    lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0)) / 10) + cmbTestTempUnitK121.SelectedItem
+                    lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1)) / 10) + cmbTestTempUnitK121.SelectedItem
+                Else
+                    txtValMisK121.Text = String.Format("{0:0.0}", toF(getFloat(analog_buff, 0))) ' scala 
+                    lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toF(toInt(reg_buff(0)) / 10)) + cmbTestTempUnitK121.SelectedItem
+                    lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toF(toInt(reg_buff(1)) / 10)) + cmbTestTempUnitK121.SelectedItem
+                End If
+                lblValMisK121.Text = cmbTestTempUnitK121.SelectedItem
+
+                txtCJCK121.Visible = True
+                lblCJCtestK121.Visible = True
+                lblCJCUnitK121.Visible = True
+                If cmbTestTempUnitK121.SelectedIndex = 0 Then
+                    txtCJCK121.Text = String.Format("{0:0.0}", toInt(bTemp(0)) / 256)
+                Else
+                    txtCJCK121.Text = String.Format("{0:0.0}", toF(toInt(bTemp(0)) / 256))
+                End If
+                lblCJCUnitK121.Text = cmbTestTempUnitK121.SelectedItem
+                lblTestNfiliK121.Visible = True
+                If (reg_buff(2) And &H200) <> 0 Then
+                    lblTestNfiliK121.Text = My.Resources.cjcAttivo
+                Else
+                    lblTestNfiliK121.Text = My.Resources.cjcNonAttivo
+                End If
+            ElseIf buff(0) = 4 Then
+
+                txtValMisK121.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
+                lblValMisK121.Text = "mV"
+                lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0)) / 10) + lblValMisK121.Text
+                lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1)) / 10) + lblValMisK121.Text
+                txtCJCK121.Visible = False
+                lblCJCtestK121.Visible = False
+                lblCJCUnitK121.Visible = False
+                cmbTestTempUnitK121.Visible = False
+
+            ElseIf buff(0) = 5 Then
+
+                txtValMisK121.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
+                lblValMisK121.Text = "%"
+                lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0)) / 10) + lblValMisK121.Text
+                lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1)) / 10) + lblValMisK121.Text
+                txtCJCK121.Visible = False
+                lblCJCtestK121.Visible = False
+                lblCJCUnitK121.Visible = False
+                cmbTestTempUnitK121.Visible = False
+
+            ElseIf buff(0) = 6 Then
+
+                txtValMisK121.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
+                lblValMisK121.Text = "uA"
+                lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(0) / 1))) + lblValMisK121.Text
+                lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(1) / 1))) + lblValMisK121.Text
+                txtCJCK121.Visible = False
+                lblCJCtestK121.Visible = False
+                lblCJCUnitK121.Visible = False
+                cmbTestTempUnitK121.Visible = False
+
+
+            Else
+
+                txtValMisK121.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
+                lblValMisK121.Text = "mV"
+                lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(0) / 1))) + lblValMisK121.Text
+                lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(1) / 1))) + lblValMisK121.Text
+                txtCJCK121.Visible = False
+                lblCJCtestK121.Visible = False
+                lblCJCUnitK121.Visible = False
+                cmbTestTempUnitK121.Visible = False
+
+            End If
+
+
+            If (analog_buff(5) And &H200) <> 0 Then 'USCITA IN MANUALE
+                txtOutPercK121.ReadOnly = False
+                lblTestAutManK121.Text = My.Resources.outputMAN
+                Dim outPerc, outMa As Double
+                Dim buffO2() As Byte
+                Try
+                    outPerc = Double.Parse(txtOutPercK121.Text)
+                Catch ex As Exception
+                    outPerc = 0
+                End Try
+                'controlo sta nel resto da -5 a 105 max min
+                If outPerc < -5 Then
+                    outPerc = -5
+                    txtOutPercK121.Text = String.Format("{0:0.0}", outPerc)
+                End If
+                If outPerc > 105 Then
+                    outPerc = 105
+                    txtOutPercK121.Text = String.Format("{0:0.0}", outPerc)
+                End If
+                outMa = (outPerc / 100 * 16) + 4
+                txtOutmAK121.Text = String.Format("{0:0.00}", outMa)
+
+                buffO2 = New Byte() {}
+                buffO2 = mRtu.Write_Single_Register(24, CInt(outMa * 1000))
+                txtOutPercK121.BackColor = Color.Violet
+
+            Else
+                txtOutPercK121.ReadOnly = True
+                Dim outMa As Double
+                outMa = toInt(analog_buff(2)) / 1000
+                txtOutmAK121.Text = String.Format("{0:0.00}", outMa)
+                lblTestAutManK121.Text = My.Resources.outputAUT
+                Dim tmpPerc As Double = ((outMa - 4) / 16) * 100
+                If tmpPerc < -5 Then tmpPerc = -5
+                If tmpPerc > 105 Then tmpPerc = 105
+                txtOutPercK121.Text = String.Format("{0:0.0}", tmpPerc)
+                txtOutPercK121.BackColor = Color.LightSkyBlue
+            End If
+            pBarTestK121.Value = 100
+
+            mCom.Serial_Close()
+
+            If (analog_buff(4) And &H8000) <> 0 Then : pnlFlag15K121.BackColor = Color.Red : Else : pnlFlag15K121.BackColor = Color.DarkGray : End If
+            If (analog_buff(4) And &H4000) <> 0 Then : pnlFlag14K121.BackColor = Color.Red : Else : pnlFlag14K121.BackColor = Color.DarkGray : End If
+            If (analog_buff(4) And &H1000) <> 0 Then : pnlFlag12K121.BackColor = Color.Red : Else : pnlFlag12K121.BackColor = Color.DarkGray : End If
+            If (analog_buff(4) And &H800) <> 0 Then : pnlFlag11K121.BackColor = Color.Red : Else : pnlFlag11K121.BackColor = Color.DarkGray : End If
+            If (analog_buff(4) And &H400) <> 0 Then : pnlFlag10K121.BackColor = Color.Red : Else : pnlFlag10K121.BackColor = Color.DarkGray : End If
+            If (analog_buff(4) And &H200) <> 0 Then : pnlFlag9K121.BackColor = Color.Red : Else : pnlFlag9K121.BackColor = Color.DarkGray : End If
+            If (analog_buff(4) And &H100) <> 0 Then : pnlFlag8K121.BackColor = Color.Red : Else : pnlFlag8K121.BackColor = Color.DarkGray : End If
+            If (analog_buff(4) And &H73) <> 0 Then : pnlFlagInternoK121.BackColor = Color.Red : Else : pnlFlagInternoK121.BackColor = Color.DarkGray : End If
+            If (analog_buff(4) And &H8) <> 0 Then : pnlFlag3K121.BackColor = Color.Red : Else : pnlFlag3K121.BackColor = Color.DarkGray : End If
+
+            Return True
+
+        Catch ex As Exception
+            endRcvTest()
+            Return False
+        End Try
+
+    End Function
+
+#End Region
+
 #Region "Timer per update dati"
 
     ''' <summary>

@@ -92,6 +92,15 @@ Partial Public Class FormProceduraGuidata
 
 
 
+    Private Sub buildReportT120(ByRef ds As clsReportT121)
+    End Sub
+
+    Private Sub buildReportK120(ByRef ds As clsReportT121)
+    End Sub
+
+    Private Sub buildReportK121(ByRef ds As clsReportT121)
+    End Sub
+
 #End Region
     '****
 
