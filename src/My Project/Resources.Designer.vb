@@ -52,9 +52,6 @@ Namespace My.Resources
             End Set
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The update check failed: the update information could not be....
-        '''</summary>
         Friend ReadOnly Property Aggiornamento() As String
             Get
                 Return ResourceManager.GetString("Aggiornamento", resourceCulture)
@@ -68,18 +65,12 @@ Namespace My.Resources
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The new language takes effect the next time the program star....
-        '''</summary>
         Friend ReadOnly Property avvertimentoLingua() As String
             Get
                 Return ResourceManager.GetString("avvertimentoLingua", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Some DIP switches of the module are on: set them all off, or....
-        '''</summary>
         Friend ReadOnly Property avvertimentoSWk120RTD() As String
             Get
                 Return ResourceManager.GetString("avvertimentoSWk120RTD", resourceCulture)
@@ -93,261 +84,174 @@ Namespace My.Resources
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Short-circuit the sensor at its far end: the resistance of t....
-        '''</summary>
         Friend ReadOnly Property ccRTD() As String
             Get
                 Return ResourceManager.GetString("ccRTD", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Check whether a newer version of the program is available?.
-        '''</summary>
         Friend ReadOnly Property checkVersione() As String
             Get
                 Return ResourceManager.GetString("checkVersione", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Cold junction compensation on.
-        '''</summary>
         Friend ReadOnly Property cjcAttivo() As String
             Get
                 Return ResourceManager.GetString("cjcAttivo", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Cold junction compensation off.
-        '''</summary>
         Friend ReadOnly Property cjcNonAttivo() As String
             Get
                 Return ResourceManager.GetString("cjcNonAttivo", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to K120 RTD module connected..
-        '''</summary>
         Friend ReadOnly Property ConnessoK120() As String
             Get
                 Return ResourceManager.GetString("ConnessoK120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to K121 module connected..
-        '''</summary>
         Friend ReadOnly Property ConnessoK121() As String
             Get
                 Return ResourceManager.GetString("ConnessoK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to T120 module connected..
-        '''</summary>
         Friend ReadOnly Property ConnessoT120() As String
             Get
                 Return ResourceManager.GetString("ConnessoT120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to T121 module connected..
-        '''</summary>
         Friend ReadOnly Property ConnessoT121() As String
             Get
                 Return ResourceManager.GetString("ConnessoT121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Line resistance.
-        '''</summary>
         Friend ReadOnly Property correzioneRTD() As String
             Get
                 Return ResourceManager.GetString("correzioneRTD", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Offset correction.
-        '''</summary>
         Friend ReadOnly Property correzioneTC() As String
             Get
                 Return ResourceManager.GetString("correzioneTC", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The file could not be loaded: it is not a valid configuratio....
-        '''</summary>
         Friend ReadOnly Property ErrLoadFile() As String
             Get
                 Return ResourceManager.GetString("ErrLoadFile", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The default configuration file could not be loaded..
-        '''</summary>
         Friend ReadOnly Property ErrLoadFileDef() As String
             Get
                 Return ResourceManager.GetString("ErrLoadFileDef", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Error in the settings file: the sensor data could not be rea....
-        '''</summary>
         Friend ReadOnly Property ErroreIni() As String
             Get
                 Return ResourceManager.GetString("ErroreIni", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The line resistance could not be read from the module..
-        '''</summary>
         Friend ReadOnly Property errReadRRtd() As String
             Get
                 Return ResourceManager.GetString("errReadRRtd", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration file could not be saved..
-        '''</summary>
         Friend ReadOnly Property ErrSaveFile() As String
             Get
                 Return ResourceManager.GetString("ErrSaveFile", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Do you want to close the program?.
-        '''</summary>
         Friend ReadOnly Property FinePrg() As String
             Get
                 Return ResourceManager.GetString("FinePrg", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to EasyLP.chm.
-        '''</summary>
         Friend ReadOnly Property HelpFile() As String
             Get
                 Return ResourceManager.GetString("HelpFile", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to K120RTD.chm.
-        '''</summary>
         Friend ReadOnly Property HelpFileK120RTD() As String
             Get
                 Return ResourceManager.GetString("HelpFileK120RTD", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to T120.chm.
-        '''</summary>
         Friend ReadOnly Property HelpFileT120() As String
             Get
                 Return ResourceManager.GetString("HelpFileT120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to 2 wires.
-        '''</summary>
         Friend ReadOnly Property nfili2() As String
             Get
                 Return ResourceManager.GetString("nfili2", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to 3 wires.
-        '''</summary>
         Friend ReadOnly Property nfili3() As String
             Get
                 Return ResourceManager.GetString("nfili3", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to 4 wires.
-        '''</summary>
         Friend ReadOnly Property nfili4() As String
             Get
                 Return ResourceManager.GetString("nfili4", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to No reply from the K120 RTD module: check the connection..
-        '''</summary>
         Friend ReadOnly Property NonConnessoK120() As String
             Get
                 Return ResourceManager.GetString("NonConnessoK120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to No reply from the K121 module: check the connection..
-        '''</summary>
         Friend ReadOnly Property NonConnessoK121() As String
             Get
                 Return ResourceManager.GetString("NonConnessoK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to No reply from the T120 module: check the connection..
-        '''</summary>
         Friend ReadOnly Property NonConnessoT120() As String
             Get
                 Return ResourceManager.GetString("NonConnessoT120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to No reply from the T121 module: check the connection..
-        '''</summary>
         Friend ReadOnly Property NonConnessoT121() As String
             Get
                 Return ResourceManager.GetString("NonConnessoT121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to No module was found on the serial ports..
-        '''</summary>
         Friend ReadOnly Property NonTrovato() As String
             Get
                 Return ResourceManager.GetString("NonTrovato", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to NO TAG.
-        '''</summary>
         Friend ReadOnly Property noTAG() As String
             Get
                 Return ResourceManager.GetString("noTAG", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to A newer version is available. Open its download page?.
-        '''</summary>
         Friend ReadOnly Property nuovaVersione() As String
             Get
                 Return ResourceManager.GetString("nuovaVersione", resourceCulture)
@@ -361,414 +265,276 @@ Namespace My.Resources
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Output: automatic.
-        '''</summary>
         Friend ReadOnly Property outputAUT() As String
             Get
                 Return ResourceManager.GetString("outputAUT", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Output: manual.
-        '''</summary>
         Friend ReadOnly Property outputMAN() As String
             Get
                 Return ResourceManager.GetString("outputMAN", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration could not be read from the T121 module..
-        '''</summary>
         Friend ReadOnly Property rcvErr() As String
             Get
                 Return ResourceManager.GetString("rcvErr", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration could not be read from the K120 RTD module....
-        '''</summary>
         Friend ReadOnly Property rcvErrK120() As String
             Get
                 Return ResourceManager.GetString("rcvErrK120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration could not be read from the K121 module..
-        '''</summary>
         Friend ReadOnly Property rcvErrK121() As String
             Get
                 Return ResourceManager.GetString("rcvErrK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration could not be read from the T120 module..
-        '''</summary>
         Friend ReadOnly Property rcvErrT120() As String
             Get
                 Return ResourceManager.GetString("rcvErrT120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Configuration read from the T121 module..
-        '''</summary>
         Friend ReadOnly Property rcvOk() As String
             Get
                 Return ResourceManager.GetString("rcvOk", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Configuration read from the K120 RTD module..
-        '''</summary>
         Friend ReadOnly Property rcvOkK120() As String
             Get
                 Return ResourceManager.GetString("rcvOkK120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Configuration read from the K121 module..
-        '''</summary>
         Friend ReadOnly Property rcvOkK121() As String
             Get
                 Return ResourceManager.GetString("rcvOkK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Configuration read from the T120 module..
-        '''</summary>
         Friend ReadOnly Property rcvOkT120() As String
             Get
                 Return ResourceManager.GetString("rcvOkT120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Cold junction compensation.
-        '''</summary>
         Friend ReadOnly Property rpCompensazione() As String
             Get
                 Return ResourceManager.GetString("rpCompensazione", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Date: .
-        '''</summary>
         Friend ReadOnly Property rpData() As String
             Get
                 Return ResourceManager.GetString("rpData", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to End of scale.
-        '''</summary>
         Friend ReadOnly Property rpFineScala() As String
             Get
                 Return ResourceManager.GetString("rpFineScala", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Firmware - serial number.
-        '''</summary>
         Friend ReadOnly Property rpInfoFWSN() As String
             Get
                 Return ResourceManager.GetString("rpInfoFWSN", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to MODULE.
-        '''</summary>
         Friend ReadOnly Property rpInfoSezione() As String
             Get
                 Return ResourceManager.GetString("rpInfoSezione", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Tag.
-        '''</summary>
         Friend ReadOnly Property rpInfoTag() As String
             Get
                 Return ResourceManager.GetString("rpInfoTag", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Module type.
-        '''</summary>
         Friend ReadOnly Property rpInfoTipoModulo() As String
             Get
                 Return ResourceManager.GetString("rpInfoTipoModulo", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to K120 RTD.
-        '''</summary>
         Friend ReadOnly Property rpInfoTipoModuloK120() As String
             Get
                 Return ResourceManager.GetString("rpInfoTipoModuloK120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to K121.
-        '''</summary>
         Friend ReadOnly Property rpInfoTipoModuloK121() As String
             Get
                 Return ResourceManager.GetString("rpInfoTipoModuloK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to T120.
-        '''</summary>
         Friend ReadOnly Property rpInfoTipoModuloT120() As String
             Get
                 Return ResourceManager.GetString("rpInfoTipoModuloT120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to T121.
-        '''</summary>
         Friend ReadOnly Property rpInfoTipoModuloT121() As String
             Get
                 Return ResourceManager.GetString("rpInfoTipoModuloT121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Start of scale.
-        '''</summary>
         Friend ReadOnly Property rpInizioScala() As String
             Get
                 Return ResourceManager.GetString("rpInizioScala", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Sensor.
-        '''</summary>
         Friend ReadOnly Property rpInputSensore() As String
             Get
                 Return ResourceManager.GetString("rpInputSensore", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to INPUT.
-        '''</summary>
         Friend ReadOnly Property rpInputSezione() As String
             Get
                 Return ResourceManager.GetString("rpInputSezione", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Wiring.
-        '''</summary>
         Friend ReadOnly Property rpNfili() As String
             Get
                 Return ResourceManager.GetString("rpNfili", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Offset.
-        '''</summary>
         Friend ReadOnly Property rpOffset() As String
             Get
                 Return ResourceManager.GetString("rpOffset", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Output on sensor fault.
-        '''</summary>
         Friend ReadOnly Property rpOutputErrore() As String
             Get
                 Return ResourceManager.GetString("rpOutputErrore", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Output filter.
-        '''</summary>
         Friend ReadOnly Property rpOutputFiltro() As String
             Get
                 Return ResourceManager.GetString("rpOutputFiltro", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Output out of scale.
-        '''</summary>
         Friend ReadOnly Property rpOutputFuoriScala() As String
             Get
                 Return ResourceManager.GetString("rpOutputFuoriScala", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Output mode.
-        '''</summary>
         Friend ReadOnly Property rpOutputMode() As String
             Get
                 Return ResourceManager.GetString("rpOutputMode", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to OUTPUT.
-        '''</summary>
         Friend ReadOnly Property rpOutputSezione() As String
             Get
                 Return ResourceManager.GetString("rpOutputSezione", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Open sensor test.
-        '''</summary>
         Friend ReadOnly Property rpTestSensoreAperto() As String
             Get
                 Return ResourceManager.GetString("rpTestSensoreAperto", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to T121 configuration report.
-        '''</summary>
         Friend ReadOnly Property rpTitoloT121() As String
             Get
                 Return ResourceManager.GetString("rpTitoloT121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Select the configuration file to load.
-        '''</summary>
         Friend ReadOnly Property SelLoadFile() As String
             Get
                 Return ResourceManager.GetString("SelLoadFile", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Select the logo for the report.
-        '''</summary>
         Friend ReadOnly Property SelLoadFileLogo() As String
             Get
                 Return ResourceManager.GetString("SelLoadFileLogo", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Save the configuration as.
-        '''</summary>
         Friend ReadOnly Property SelSaveFile() As String
             Get
                 Return ResourceManager.GetString("SelSaveFile", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration could not be sent to the T121 module..
-        '''</summary>
         Friend ReadOnly Property sendErr() As String
             Get
                 Return ResourceManager.GetString("sendErr", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The sensor table could not be sent to the K121 module: .
-        '''</summary>
         Friend ReadOnly Property sendErrFileK121() As String
             Get
                 Return ResourceManager.GetString("sendErrFileK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The sensor table could not be sent to the T121 module: .
-        '''</summary>
         Friend ReadOnly Property sendErrFileT121() As String
             Get
                 Return ResourceManager.GetString("sendErrFileT121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration could not be sent to the K120 RTD module..
-        '''</summary>
         Friend ReadOnly Property sendErrK120() As String
             Get
                 Return ResourceManager.GetString("sendErrK120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration could not be sent to the K121 module..
-        '''</summary>
         Friend ReadOnly Property sendErrK121() As String
             Get
                 Return ResourceManager.GetString("sendErrK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The configuration could not be sent to the T120 module..
-        '''</summary>
         Friend ReadOnly Property sendErrT120() As String
             Get
                 Return ResourceManager.GetString("sendErrT120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Configuration sent to the T121 module..
-        '''</summary>
         Friend ReadOnly Property sendOk() As String
             Get
                 Return ResourceManager.GetString("sendOk", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Configuration sent to the K120 RTD module..
-        '''</summary>
         Friend ReadOnly Property sendOkK120() As String
             Get
                 Return ResourceManager.GetString("sendOkK120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Configuration sent to the K121 module..
-        '''</summary>
         Friend ReadOnly Property sendOkK121() As String
             Get
                 Return ResourceManager.GetString("sendOkK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Configuration sent to the T120 module..
-        '''</summary>
         Friend ReadOnly Property sendOkT120() As String
             Get
                 Return ResourceManager.GetString("sendOkT120", resourceCulture)
@@ -782,63 +548,42 @@ Namespace My.Resources
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Connected to K120 RTD.
-        '''</summary>
         Friend ReadOnly Property StConnessoK120() As String
             Get
                 Return ResourceManager.GetString("StConnessoK120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Connected to K121.
-        '''</summary>
         Friend ReadOnly Property StConnessoK121() As String
             Get
                 Return ResourceManager.GetString("StConnessoK121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Connected to T120.
-        '''</summary>
         Friend ReadOnly Property StConnessoT120() As String
             Get
                 Return ResourceManager.GetString("StConnessoT120", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Connected to T121.
-        '''</summary>
         Friend ReadOnly Property StConnessoT121() As String
             Get
                 Return ResourceManager.GetString("StConnessoT121", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to not connected.
-        '''</summary>
         Friend ReadOnly Property StNonConnesso() As String
             Get
                 Return ResourceManager.GetString("StNonConnesso", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to Offline.
-        '''</summary>
         Friend ReadOnly Property StOffline() As String
             Get
                 Return ResourceManager.GetString("StOffline", resourceCulture)
             End Get
         End Property
 
-        '''<summary>
-        '''  Looks up a localized string similar to The program is up to date..
-        '''</summary>
         Friend ReadOnly Property versioneAggiornata() As String
             Get
                 Return ResourceManager.GetString("versioneAggiornata", resourceCulture)
