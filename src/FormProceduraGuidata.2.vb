@@ -622,6 +622,33 @@ Partial Public Class FormProceduraGuidata
         setStatoOffline()
     End Sub
 
+    Private Sub btnT120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnT120.Click
+        stato = 5
+        nuovaTab()
+        btnAvanti.Enabled = False
+        btnIndietro.Enabled = True
+        device = 1
+        customDevice()
+        setStatoOffline()
+    End Sub
+
+    Private Sub btnK120RTD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnK120RTD.Click
+        stato = 5
+        nuovaTab()
+        btnAvanti.Enabled = False
+        btnIndietro.Enabled = True
+        device = 2
+        customDevice()
+        setStatoOffline()
+    End Sub
+
+    Private Sub btnTornaMenuCfg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTornaMenuCfg.Click
+        stato = 5
+        nuovaTab()
+        btnAvanti.Enabled = False
+        btnIndietro.Enabled = True
+    End Sub
+
     Private Sub btnRicercaAut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRicercaAut.Click
         offline = False
         setOffline(offline)

@@ -513,6 +513,116 @@ Partial Public Class FormProceduraGuidata
 
 #End Region
 
+#Region "Stato 13 e 16: eventi"
+
+    Private Sub cmbNfiliT120_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNfiliT120.SelectedIndexChanged
+        If cmbNfiliT120.SelectedIndex = 0 Then
+            btnOffsetT120.Enabled = True
+        Else
+            btnOffsetT120.Enabled = False
+            txtOffsetT120.Text = String.Format("{0:0.0}", 0)
+        End If
+    End Sub
+
+    Private Sub cmbNfiliK120_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNfiliK120.SelectedIndexChanged
+        If cmbNfiliK120.SelectedIndex = 0 Then
+            btnOffsetK120.Enabled = True
+        Else
+            btnOffsetK120.Enabled = False
+            txtOffsetK120.Text = String.Format("{0:0.0}", 0)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Converts the scale between °C and °F, guarded by lastunit as cmbTempUnit is. The offset is
+    ''' in ohm and stays as it is.
+    ''' </summary>
+    Private Sub cmbUnitaMisuraT120_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbUnitaMisuraT120.SelectedIndexChanged
+        If cmbUnitaMisuraT120.SelectedIndex = lastunit Then Exit Sub
+        lastunit = cmbUnitaMisuraT120.SelectedIndex
+        If cmbUnitaMisuraT120.SelectedIndex = 1 Then
+            txtInizioScalaT120.Text = String.Format("{0:0.0}", toF(CDbl(txtInizioScalaT120.Text)))
+            txtFineScalaT120.Text = String.Format("{0:0.0}", toF(CDbl(txtFineScalaT120.Text)))
+        Else
+            txtInizioScalaT120.Text = String.Format("{0:0.0}", toC(CDbl(txtInizioScalaT120.Text)))
+            txtFineScalaT120.Text = String.Format("{0:0.0}", toC(CDbl(txtFineScalaT120.Text)))
+        End If
+        lblInizioScalaT120.Text = CStr(cmbUnitaMisuraT120.SelectedItem)
+        lblFineScalaT120.Text = CStr(cmbUnitaMisuraT120.SelectedItem)
+    End Sub
+
+    Private Sub cmbUnitaMisuraK120_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbUnitaMisuraK120.SelectedIndexChanged
+        If cmbUnitaMisuraK120.SelectedIndex = lastunit Then Exit Sub
+        lastunit = cmbUnitaMisuraK120.SelectedIndex
+        If cmbUnitaMisuraK120.SelectedIndex = 1 Then
+            txtInizioScalaK120.Text = String.Format("{0:0.0}", toF(CDbl(txtInizioScalaK120.Text)))
+            txtFineScalaK120.Text = String.Format("{0:0.0}", toF(CDbl(txtFineScalaK120.Text)))
+        Else
+            txtInizioScalaK120.Text = String.Format("{0:0.0}", toC(CDbl(txtInizioScalaK120.Text)))
+            txtFineScalaK120.Text = String.Format("{0:0.0}", toC(CDbl(txtFineScalaK120.Text)))
+        End If
+        lblInizioScalaK120.Text = CStr(cmbUnitaMisuraK120.SelectedItem)
+        lblFineScalaK120.Text = CStr(cmbUnitaMisuraK120.SelectedItem)
+    End Sub
+
+    ''' <summary>
+    ''' The 2-wire line resistance correction, in ohm, as btnCorrezione_Click does for an RTD.
+    ''' </summary>
+    Private Sub btnOffsetT120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOffsetT120.Click
+        Dim f As New frmOffset(1, CStr(cmbModbusCom.SelectedItem), CSng(txtOffsetT120.Text), "ohm", 50, 0, offline)
+        If f.ShowDialog() = DialogResult.OK Then
+            txtOffsetT120.Text = String.Format("{0:0.00}", f.numOffset.Value)
+        End If
+    End Sub
+
+    Private Sub btnOffsetK120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOffsetK120.Click
+        Dim f As New frmOffset(1, CStr(cmbModbusCom.SelectedItem), CSng(txtOffsetK120.Text), "ohm", 50, 0, offline)
+        If f.ShowDialog() = DialogResult.OK Then
+            txtOffsetK120.Text = String.Format("{0:0.00}", f.numOffset.Value)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The scale dialog within the range that checkScalaT120 applies for the sensor and unit.
+    ''' </summary>
+    Private Sub btnScalaT120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScalaT120.Click
+        Dim inizio As Double = -200.0F
+        Dim fine As Double = 650.0F
+        If cmbSensoreT120.SelectedIndex = 1 Then
+            inizio = -60.0F
+            fine = 250.0F
+        End If
+        If cmbUnitaMisuraT120.SelectedIndex = 1 Then
+            inizio = toF(inizio)
+            fine = toF(fine)
+        End If
+        Dim f As New frmScala(CStr(cmbUnitaMisuraT120.SelectedItem), CDbl(txtInizioScalaT120.Text), CDbl(txtFineScalaT120.Text), 1, CSng(inizio), CSng(fine))
+        If f.ShowDialog() = DialogResult.OK Then
+            txtInizioScalaT120.Text = String.Format("{0:0.0}", f.x4)
+            txtFineScalaT120.Text = String.Format("{0:0.0}", f.x20)
+        End If
+    End Sub
+
+    Private Sub btnScalaK120_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScalaK120.Click
+        Dim inizio As Double = -200.0F
+        Dim fine As Double = 650.0F
+        If cmbSensoreK120.SelectedIndex = 1 Then
+            inizio = -60.0F
+            fine = 250.0F
+        End If
+        If cmbUnitaMisuraK120.SelectedIndex = 1 Then
+            inizio = toF(inizio)
+            fine = toF(fine)
+        End If
+        Dim f As New frmScala(CStr(cmbUnitaMisuraK120.SelectedItem), CDbl(txtInizioScalaK120.Text), CDbl(txtFineScalaK120.Text), 1, CSng(inizio), CSng(fine))
+        If f.ShowDialog() = DialogResult.OK Then
+            txtInizioScalaK120.Text = String.Format("{0:0.0}", f.x4)
+            txtFineScalaK120.Text = String.Format("{0:0.0}", f.x20)
+        End If
+    End Sub
+
+#End Region
+
 #Region "BOTTONI"
     ''' <summary>
     ''' Example: toF(100) = 212, and toC(212) gives back 100.

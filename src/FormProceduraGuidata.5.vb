@@ -307,7 +307,7 @@ Partial Public Class FormProceduraGuidata
                     values(2) = values(2) Or 256   '&H100
                     'offset per compensare termo
                     If (CSng(txtOffsetK121.Text) = 0) Then
-                        txtOffsetK121.Text = "0,001"
+                        txtOffsetK121.Text = CStr(0.001)
                     End If
                     If (cmbTempUnitK121.SelectedIndex = 0) Then
                         setFloat(values, 4, CSng(txtOffsetK121.Text))

@@ -163,10 +163,8 @@ Partial Public Class FormProceduraGuidata
 
                 txtValMis.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
                 lblValMis.Text = "mV"
-                ' CInt rounds the tenths to a whole number before formatting, so a register of
-                ' 1234 shows as "123.0" and not "123.4".
-                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(0) / 10))) + lblValMis.Text
-                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(1) / 10))) + lblValMis.Text
+                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0)) / 10) + lblValMis.Text
+                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1)) / 10) + lblValMis.Text
                 txtCJC.Visible = False
                 lblCJCtest.Visible = False
                 lblCJCUnit.Visible = False
@@ -176,8 +174,8 @@ Partial Public Class FormProceduraGuidata
 
                 txtValMis.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
                 lblValMis.Text = "%"
-                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(0) / 10))) + lblValMis.Text
-                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(1) / 10))) + lblValMis.Text
+                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0)) / 10) + lblValMis.Text
+                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1)) / 10) + lblValMis.Text
                 txtCJC.Visible = False
                 lblCJCtest.Visible = False
                 lblCJCUnit.Visible = False

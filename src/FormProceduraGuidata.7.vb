@@ -557,6 +557,18 @@ Partial Public Class FormProceduraGuidata
 
     End Sub
 
+    Private Sub Label163_Click(sender As System.Object, e As System.EventArgs) Handles Label163.Click
+
+    End Sub
+
+    Private Sub TabPage1_Click(sender As System.Object, e As System.EventArgs) Handles TabPage1.Click
+
+    End Sub
+
+    Private Sub TabPage20_Click(sender As System.Object, e As System.EventArgs) Handles TabPage20.Click
+
+    End Sub
+
     ''' <summary>
     ''' logo.bmp must sit next to the INI file, or Image.FromFile throws to the caller. The image
     ''' stays locked until it is disposed after the report dialog closes.

@@ -218,7 +218,7 @@ Partial Public Class FormProceduraGuidata
             ifile = IO.Path.Combine(IO.Path.GetDirectoryName(inifile), ifile)
             loadPuntiCJC(ifile, cjctmp, cjcmVtmp)
             'disabilita CJC se NO cjc is selected
-            If Me.cmbCJCK121.SelectedIndex = 0 Then
+            If Me.cmbCJC.SelectedIndex = 0 Then
                 cjcEnable = False
             Else
                 cjcEnable = True
