@@ -835,6 +835,26 @@ Partial Public Class FormProceduraGuidata
         pBarTest.Value = 0
     End Sub
 
+    Private Sub Timer3_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer3.Tick
+        Timer3.Stop()
+        If (rcvTestT120() = False) Then
+            Timer3.Start()
+        Else
+            Timer3.Start()
+        End If
+        pBarT120.Value = 0
+    End Sub
+
+    Private Sub Timer4_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer4.Tick
+        Timer4.Stop()
+        If (rcvTestK120() = False) Then
+            Timer4.Start()
+        Else
+            Timer4.Start()
+        End If
+        pBarK120.Value = 0
+    End Sub
+
 #End Region
 
 End Class

@@ -182,6 +182,142 @@ Partial Public Class FormProceduraGuidata
     End Function
 
     ''' <summary>
+    ''' rcvTestK120 for the T120 test page.
+    ''' </summary>
+    Private Function rcvTestT120() As Boolean
+
+        Try
+            'testa che il sensore risponda
+            If mCom.Serial_isOpen Then mCom.Serial_Close()
+            mCom.Serial_Open(cmbModbusCom.SelectedItem, 9600, Parity.None, 8, StopBits.One, 300, Handshake.None)
+            mRtu.Modbus_setSerial(mCom)
+            mRtu.nRetry = 3
+            mRtu.Address = 1
+            mRtu.Timeout = 300
+            Dim dati1 As Integer()
+            dati1 = New Integer() {}
+            dati1 = mRtu.Read_Holding_Registers(22, 6)
+
+            pBarT120.Value = 50
+            If dati1.Length = 0 Then
+                endRcvTest()
+                Return False
+            End If
+            Dim dati2 As Integer()
+            dati2 = New Integer() {}
+            dati2 = mRtu.Read_Holding_Registers(37, 6)
+            pBarT120.Value = 60
+            If dati2.Length = 0 Then
+                endRcvTest()
+                Return False
+            End If
+            lblSensoreTT120.Text = Label93.Text + " : " + cmbSensoreT120.Items(((dati2(2) And &H800) \ &H800))
+            lblUscitaTT120.Text = Label113.Text + " : " + cmbOutModeT120.Items(((dati2(2) And &H400) \ &H400))
+            lblFiltroTT120.Text = Label89.Text + " : " + cmbOutFilterT120.Items(dati2(3))
+            If cmbUnitaMisuraTT120.SelectedIndex = 0 Then
+                txtMisuraTT120.Text = String.Format("{0:0.0}", getFloat(dati1, 0))
+                lblInizioSCalaTT120.Text = Label99.Text + " : " + String.Format("{0:0.0} ", (toInt(dati2(0)) / 10.0)) + cmbUnitaMisuraTT120.SelectedItem
+                lblFineScalaTT120.Text = Label98.Text + " : " + String.Format("{0:0.0} ", (toInt(dati2(1)) / 10.0)) + cmbUnitaMisuraTT120.SelectedItem
+            Else
+                txtMisuraTT120.Text = String.Format("{0:0.0}", toF(getFloat(dati1, 0)))
+                lblInizioSCalaTT120.Text = Label99.Text + " : " + String.Format("{0:0.0} ", toF(toInt(dati2(0)) / 10.0)) + cmbUnitaMisuraTT120.SelectedItem
+                lblFineScalaTT120.Text = Label98.Text + " : " + String.Format("{0:0.0} ", toF(toInt(dati2(1)) / 10.0)) + cmbUnitaMisuraTT120.SelectedItem
+            End If
+            lblUnitaMisuraTT120.Text = cmbUnitaMisuraTT120.SelectedItem
+            Dim nf As Single = getFloat(dati2, 4)
+            If (dati2(2) And &H100) <> 0 Then
+                If nf = 0.0 Then
+                    lblNfiliTT120.Text = Label91.Text & " : " & My.Resources.nfili4
+                Else
+                    lblNfiliTT120.Text = Label91.Text & " : " & My.Resources.nfili2
+                End If
+            Else
+                lblNfiliTT120.Text = Label91.Text & " : " & My.Resources.nfili3
+            End If
+
+            If (dati1(5) And &H200) <> 0 Then
+                txtUscitaPercTT120.ReadOnly = False
+                lblAutManTT120.Text = My.Resources.outputMAN
+                Dim outp As Double
+                Try
+                    outp = Double.Parse(txtUscitaPercTT120.Text)
+                Catch ex As Exception
+                    outp = 0
+                End Try
+                If outp < -5 Then
+                    outp = -5
+                    txtUscitaPercTT120.Text = String.Format("{0:0.0}", outp)
+                End If
+                If outp > 105 Then
+                    outp = 105
+                    txtUscitaPercTT120.Text = String.Format("{0:0.0}", outp)
+                End If
+                Dim out As Double = ((outp / 100.0F) * 16.0F) + 4.0F
+                txtUscitamATT120.Text = String.Format("{0:0.00}", out)
+                Dim risposta As Byte()
+                risposta = New Byte() {}
+                risposta = mRtu.Write_Single_Register(24, out * 1000.0F)
+                txtUscitaPercTT120.BackColor = Color.Violet
+                pnlTT120.BackColor = Color.Violet
+            Else
+                txtUscitaPercTT120.ReadOnly = True
+                Dim out As Double = toInt(dati1(2)) / 1000.0F
+                txtUscitamATT120.Text = String.Format("{0:0.00}", out)
+                lblAutManTT120.Text = My.Resources.outputAUT
+                Dim outp As Double = ((out - 4.0F) / 16.0F) * 100.0F
+                If outp < -5 Then outp = -5
+                If outp > 105 Then outp = 105
+                txtUscitaPercTT120.Text = String.Format("{0:0.0}", outp)
+                txtUscitaPercTT120.BackColor = Color.LightSkyBlue
+                pnlTT120.BackColor = Color.LightSkyBlue
+
+            End If
+            pBarT120.Value = 100
+            mCom.Serial_Close()
+
+            If (dati1(4) And &H3) <> &H0 Then
+                pnlFlagInternoT120.BackColor = Color.Red
+            Else
+                pnlFlagInternoT120.BackColor = Color.DarkGray
+            End If
+            If (dati1(4) And &H8) <> &H0 Then
+                pnlFlag3T120.BackColor = Color.Red
+            Else
+                pnlFlag3T120.BackColor = Color.DarkGray
+            End If
+            If (dati1(4) And &H100) <> &H0 Then
+                pnlFlag8T120.BackColor = Color.Red
+            Else
+                pnlFlag8T120.BackColor = Color.DarkGray
+            End If
+            If (dati1(4) And &H200) <> &H0 Then
+                pnlFlag9T120.BackColor = Color.Red
+            Else
+                pnlFlag9T120.BackColor = Color.DarkGray
+            End If
+            If (dati1(4) And &H400) <> &H0 Then
+                pnlFlag10T120.BackColor = Color.Red
+            Else
+                pnlFlag10T120.BackColor = Color.DarkGray
+            End If
+            If (dati1(4) And &H800) <> &H0 Then
+                pnlFlag11T120.BackColor = Color.Red
+            Else
+                pnlFlag11T120.BackColor = Color.DarkGray
+            End If
+            If (dati1(4) And &H1000) <> &H0 Then
+                pnlFLag12T120.BackColor = Color.Red
+            Else
+                pnlFLag12T120.BackColor = Color.DarkGray
+            End If
+            Return True
+        Catch ex As Exception
+            endRcvTest()
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
     ''' Device 0, 1 and 2 pick their own message. Any other value falls through to the K121 text.
     ''' </summary>
     Private Sub endRcvTest()
@@ -237,6 +373,76 @@ Partial Public Class FormProceduraGuidata
         Catch ex As Exception
             endBtnAutMan()
             Timer2.Start()
+        End Try
+    End Sub
+
+    Private Sub btnAutManTT120_Click(sender As System.Object, e As System.EventArgs) Handles btnAutManTT120.Click
+        Try
+            Timer3.Stop()
+            If mCom.Serial_isOpen Then mCom.Serial_Close()
+            mCom.Serial_Open(cmbModbusCom.SelectedItem, 9600, Parity.None, 8, StopBits.One, 300, Handshake.None)
+            mRtu.Modbus_setSerial(mCom)
+            mRtu.nRetry = 3
+            mRtu.Address = 1
+            mRtu.Timeout = 300
+            Dim dati1 As Integer()
+            dati1 = New Integer() {}
+            dati1 = mRtu.Read_Holding_Registers(27, 1)
+            If dati1.Length = 0 Then
+                endBtnAutMan()
+                Timer3.Start()
+                Return
+            End If
+            Dim flag As Integer
+            If (dati1(0) And &H200) <> &H0 Then
+                flag = dati1(0) And &HFDFF
+            Else
+                flag = dati1(0) Or &H200
+            End If
+            Dim risposta As Byte()
+            risposta = New Byte() {}
+            risposta = mRtu.Write_Single_Register(27, flag)
+            mCom.Serial_Close()
+            outpVal = CDbl(txtUscitaPercTT120.Text)
+            Timer3.Start()
+        Catch ex As Exception
+            endBtnAutMan()
+            Timer3.Start()
+        End Try
+    End Sub
+
+    Private Sub btnAutManTK120_Click(sender As System.Object, e As System.EventArgs) Handles btnAutManTK120.Click
+        Try
+            Timer4.Stop()
+            If mCom.Serial_isOpen Then mCom.Serial_Close()
+            mCom.Serial_Open(cmbModbusCom.SelectedItem, 9600, Parity.None, 8, StopBits.One, 300, Handshake.None)
+            mRtu.Modbus_setSerial(mCom)
+            mRtu.nRetry = 3
+            mRtu.Address = 1
+            mRtu.Timeout = 300
+            Dim dati1 As Integer()
+            dati1 = New Integer() {}
+            dati1 = mRtu.Read_Holding_Registers(27, 1)
+            If dati1.Length = 0 Then
+                endBtnAutMan()
+                Timer4.Start()
+                Return
+            End If
+            Dim flag As Integer
+            If (dati1(0) And &H200) <> &H0 Then
+                flag = dati1(0) And &HFDFF
+            Else
+                flag = dati1(0) Or &H200
+            End If
+            Dim risposta As Byte()
+            risposta = New Byte() {}
+            risposta = mRtu.Write_Single_Register(27, flag)
+            mCom.Serial_Close()
+            outpVal = CDbl(txtUscitaPercTK120.Text)
+            Timer4.Start()
+        Catch ex As Exception
+            endBtnAutMan()
+            Timer4.Start()
         End Try
     End Sub
 

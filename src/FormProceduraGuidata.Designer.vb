@@ -637,6 +637,7 @@ Partial Class FormProceduraGuidata
         Me.lblValMis.AutoSize = True
         resources.ApplyResources(Me.cmbTestTempUnit, "cmbTestTempUnit")
         Me.cmbTestTempUnit.Name = "cmbTestTempUnit"
+        Me.cmbTestTempUnit.Items.AddRange(New Object() {resources.GetString("cmbTestTempUnit.Items"), resources.GetString("cmbTestTempUnit.Items1")})
         resources.ApplyResources(Me.lblCJCtest, "lblCJCtest")
         Me.lblCJCtest.Name = "lblCJCtest"
         Me.lblCJCtest.AutoSize = True
@@ -1192,6 +1193,7 @@ Partial Class FormProceduraGuidata
         Me.lblValMisK121.AutoSize = True
         resources.ApplyResources(Me.cmbTestTempUnitK121, "cmbTestTempUnitK121")
         Me.cmbTestTempUnitK121.Name = "cmbTestTempUnitK121"
+        Me.cmbTestTempUnitK121.Items.AddRange(New Object() {resources.GetString("cmbTestTempUnitK121.Items"), resources.GetString("cmbTestTempUnitK121.Items1")})
         resources.ApplyResources(Me.lblCJCtestK121, "lblCJCtestK121")
         Me.lblCJCtestK121.Name = "lblCJCtestK121"
         Me.lblCJCtestK121.AutoSize = True
