@@ -69,6 +69,15 @@ Public Class Harness
         End Sub))
     End Sub
 
+    ''' <summary>Lets the program run (timers, dialogs) for ms milliseconds, or until done.</summary>
+    Public Sub Pump(ByVal ms As Integer, Optional ByVal done As Func(Of Boolean) = Nothing)
+        Dim w As Stopwatch = Stopwatch.StartNew()
+        Do While w.ElapsedMilliseconds < ms AndAlso (done Is Nothing OrElse Not done())
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
     Public Sub Click(ByVal b As Button)
         Assert.True(b.Enabled AndAlso b.Visible, b.Name & " is not clickable; messages: " & String.Join(" | ", Messages))
         b.PerformClick()
