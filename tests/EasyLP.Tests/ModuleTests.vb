@@ -129,6 +129,35 @@ Public Class ModuleTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MillivoltScaleShowsSignedTenths()
+        Using mp As New ModuleOnPort("T121"), h As New Harness()
+            mp.Sim.Regs(273) = 4 * 256 + 20
+            mp.Sim.Regs(256) = 65536 - 100
+            mp.Sim.Regs(257) = 123
+            Connect(h)
+            h.Click(h.Form.btnTestCfg)
+            h.Pump(5000, Function() h.Form.lblTestInizioScala.Text.EndsWith(" mV"))
+            Assert.EndsWith(": -10.0 mV", h.Form.lblTestInizioScala.Text)
+            Assert.EndsWith(": 12.3 mV", h.Form.lblTestFondoScala.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub K121TwoWiresWithNoOffsetSendAThousandthOfAnOhm()
+        Using mp As New ModuleOnPort("K121"), h As New Harness()
+            Connect(h)
+            h.Click(h.Form.btnNuovaCfg)
+            h.Click(h.Form.btnAvanti)
+            h.Form.cmbNfiliK121.SelectedIndex = 0
+            h.Form.txtOffsetK121.Text = "0.00"
+            h.Click(h.Form.btnAvanti)
+            h.Click(h.Form.btnAvanti)
+            h.Click(h.Form.Btn_InviaCfg)
+            Assert.Equal(0.001F, mp.Sim.GetFloat(260))
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("T121", "cmbTestTempUnit,txtValMis,txtOutmA,txtOutPerc,btnAutMan,pnlFlag3,Timer2,lblTestFondoScala")>
     <InlineData("T120", "cmbUnitaMisuraTT120,txtMisuraTT120,txtUscitamATT120,txtUscitaPercTT120,btnAutManTT120,pnlFlag3T120,Timer3,lblFineScalaTT120")>
