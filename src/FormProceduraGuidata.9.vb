@@ -92,13 +92,94 @@ Partial Public Class FormProceduraGuidata
 
 
 
+    ''' <summary>
+    ''' The title, date, version and module section of a report, as buildReportT121 fills them.
+    ''' </summary>
+    Private Sub buildReportTesta(ByRef ds As clsReportT121, ByVal titolo As String, ByVal tipoModulo As String)
+        Dim strVers As String = String.Format("V{0}{1}{2}", My.Application.Info.Version.Major, My.Application.Info.Version.Minor, My.Application.Info.Version.Build)
+        ds.dsVersione = My.Application.Info.ProductName & " " & strVers
+        ds.dsTitolo = titolo
+        ds.dsData = My.Resources.rpData & DateTime.Now.ToString("HH:mm dd/MM/yyyy")
+        ds.dsInfoSezione = My.Resources.rpInfoSezione
+        ds.dsInfoTipoModuloTxt = My.Resources.rpInfoTipoModulo
+        ds.dsInfoTipoModulo = tipoModulo
+        ds.dsInfoFWSNTxt = My.Resources.rpInfoFWSN
+        ds.dsInfoFWSN = txtVersione.Text & " - " & txtNumSerie.Text
+        ds.dsInfoTagTxt = My.Resources.rpInfoTag
+        ds.dsInfoTag = txtTAG.Text
+        ds.dsInputSezione = My.Resources.rpInputSezione
+        ds.dsInputSensoreTxt = My.Resources.rpInputSensore
+        ds.dsInputNfiliTxt = My.Resources.rpNfili
+        ds.dsInputOffsetTxt = My.Resources.rpOffset
+        ds.dsInputInizioScalaTxt = My.Resources.rpInizioScala
+        ds.dsInputFineScalaTxt = My.Resources.rpFineScala
+        ds.dsInputCompensazioneTxt = My.Resources.rpCompensazione
+        ds.dsInputTestSensoreApertoTxt = My.Resources.rpTestSensoreAperto
+        ds.dsOutputSezione = My.Resources.rpOutputSezione
+        ds.dsOutputModeTxt = My.Resources.rpOutputMode
+        ds.dsOutputFuoriScalaTxt = My.Resources.rpOutputFuoriScala
+        ds.dsOutputErroreTxt = My.Resources.rpOutputErrore
+        ds.dsOutputFiltroTxt = My.Resources.rpOutputFiltro
+    End Sub
+
+    ''' <summary>
+    ''' The T120 has no cold junction and no open sensor test: both are reported as "-".
+    ''' </summary>
     Private Sub buildReportT120(ByRef ds As clsReportT121)
+        buildReportTesta(ds, My.Resources.rpTitoloT120, My.Resources.rpInfoTipoModuloT120)
+        ds.dsInputSensore = cmbSensoreT120.SelectedItem
+        ds.dsInputNfili = cmbNfiliT120.SelectedItem
+        ds.dsInputOffset = txtOffsetT120.Text & " " & Label90.Text
+        ds.dsInputInizioScala = txtInizioScalaT120.Text & " " & lblInizioScalaT120.Text
+        ds.dsInputFineScala = txtFineScalaT120.Text & " " & lblFineScalaT120.Text
+        ds.dsInputCompensazione = "-"
+        ds.dsInputTestSensoreAperto = "-"
+        ds.dsOutputMode = cmbOutModeT120.SelectedItem
+        ds.dsOutputFuoriScala = cmbOutOverT120.SelectedItem
+        ds.dsOutputErrore = cmbOutFaultT120.SelectedItem
+        ds.dsOutputFiltro = cmbOutFilterT120.SelectedItem
     End Sub
 
     Private Sub buildReportK120(ByRef ds As clsReportT121)
+        buildReportTesta(ds, My.Resources.rpTitoloK120, My.Resources.rpInfoTipoModuloK120)
+        ds.dsInputSensore = cmbSensoreK120.SelectedItem
+        ds.dsInputNfili = cmbNfiliK120.SelectedItem
+        ds.dsInputOffset = txtOffsetK120.Text & " " & Label128.Text
+        ds.dsInputInizioScala = txtInizioScalaK120.Text & " " & lblInizioScalaK120.Text
+        ds.dsInputFineScala = txtFineScalaK120.Text & " " & lblFineScalaK120.Text
+        ds.dsInputCompensazione = "-"
+        ds.dsInputTestSensoreAperto = "-"
+        ds.dsOutputMode = cmbUscitaModoK120.SelectedItem
+        ds.dsOutputFuoriScala = cmbUscitaOverK120.SelectedItem
+        ds.dsOutputErrore = cmbUscitaFaultK120.SelectedItem
+        ds.dsOutputFiltro = cmbUscitaFiltroK120.SelectedItem
     End Sub
 
+    ''' <summary>
+    ''' As buildReportT121, from the K121 pages: a field whose control is hidden for the chosen
+    ''' sensor is reported as "-".
+    ''' </summary>
     Private Sub buildReportK121(ByRef ds As clsReportT121)
+        buildReportTesta(ds, My.Resources.rpTitoloK121, My.Resources.rpInfoTipoModuloK121)
+        ds.dsInputSensore = Inpt_typeK121.SelectedItem
+        ds.dsInputNfili = If(cmbNfiliK121.Visible, CStr(cmbNfiliK121.SelectedItem), "-")
+        ds.dsInputOffset = If(txtOffsetK121.Visible, txtOffsetK121.Text & " " & lblOffsetUnitK121.Text, "-")
+        ds.dsInputInizioScala = txtInizioScalaK121.Text & " " & lblUnitInizioScalaK121.Text
+        ds.dsInputFineScala = txtFondoScalaK121.Text & " " & lblUnitFondoScalaK121.Text
+        ds.dsInputCompensazione = If(cmbCJCK121.Visible, CStr(cmbCJCK121.SelectedItem), "-")
+        ds.dsInputTestSensoreAperto = If(cmbTestJ3openK121.Visible, CStr(cmbTestJ3openK121.SelectedItem), "-")
+        ds.dsOutputMode = cmbOutInvK121.SelectedItem
+        ds.dsOutputFuoriScala = cmbOutOverK121.SelectedItem
+        ds.dsOutputErrore = cmbOutFaultK121.SelectedItem
+        ds.dsOutputFiltro = cmbFilterK121.SelectedItem
+    End Sub
+
+    Private Sub btnReport1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReport1.Click
+        showReport()
+    End Sub
+
+    Private Sub btnReport2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnReport2.Click
+        showReport()
     End Sub
 
 #End Region

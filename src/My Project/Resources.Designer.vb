@@ -457,6 +457,24 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property rpTitoloK120() As String
+            Get
+                Return ResourceManager.GetString("rpTitoloK120", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property rpTitoloK121() As String
+            Get
+                Return ResourceManager.GetString("rpTitoloK121", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property rpTitoloT120() As String
+            Get
+                Return ResourceManager.GetString("rpTitoloT120", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property rpTitoloT121() As String
             Get
                 Return ResourceManager.GetString("rpTitoloT121", resourceCulture)

@@ -97,7 +97,8 @@ Public Class Harness
             If i < 0 Then Continue For
             Dim handler As Action(Of Form) = handlers(i).Value
             handlers.RemoveAt(i)
-            handler(f)
+            ' Run outside the tick, so that a dialog the handler opens is answered too.
+            f.BeginInvoke(handler, f)
         Next
     End Sub
 
