@@ -162,6 +162,12 @@ Namespace My.Resources
             End Get
         End Property
 
+        Friend ReadOnly Property errPuntoCustom() As String
+            Get
+                Return ResourceManager.GetString("errPuntoCustom", resourceCulture)
+            End Get
+        End Property
+
         Friend ReadOnly Property errReadRRtd() As String
             Get
                 Return ResourceManager.GetString("errReadRRtd", resourceCulture)
@@ -171,6 +177,12 @@ Namespace My.Resources
         Friend ReadOnly Property ErrSaveFile() As String
             Get
                 Return ResourceManager.GetString("ErrSaveFile", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property errSegmentoCustom() As String
+            Get
+                Return ResourceManager.GetString("errSegmentoCustom", resourceCulture)
             End Get
         End Property
 
