@@ -756,7 +756,7 @@ Partial Public Class FormProceduraGuidata
     End Sub
 
     Private Sub InformazioniToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InformazioniToolStripMenuItem.Click
-
+        visualizzaMsg(My.Application.Info.ProductName & " " & Label_version.Text)
     End Sub
 
     Private Sub Label124_Click(sender As System.Object, e As System.EventArgs) Handles Label124.Click

@@ -12,15 +12,20 @@ Public Class Harness
 
     Public ReadOnly Form As FormProceduraGuidata
     Public ReadOnly Dir As String
+    Private ReadOnly root As String
+    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
     Public ReadOnly Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.OK
     Private ReadOnly handlers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private WithEvents watch As New Timer With {.Interval = 30}
 
     Public Sub New(Optional ByVal prepare As Action(Of String) = Nothing)
-        Dir = Path.Combine(Path.GetTempPath(), "easylp-" & Guid.NewGuid().ToString("N"))
+        ' The program finds its settings at DORLELIO/DORLELIO below the working directory.
+        root = Path.Combine(Path.GetTempPath(), "easylp-" & Guid.NewGuid().ToString("N"))
+        Dir = Path.Combine(root, "DORLELIO", "DORLELIO")
         Dim src As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DORLELIO", "DORLELIO")
         Directory.CreateDirectory(Dir)
+        Environment.CurrentDirectory = root
         For Each f As String In Directory.GetFiles(src)
             File.Copy(f, Path.Combine(Dir, Path.GetFileName(f)))
         Next
@@ -31,7 +36,6 @@ Public Class Harness
         FormProceduraGuidata.defaultK120INI = Path.Combine(exeDir, "default.k120rtd")
         FormProceduraGuidata.defaultK121INI = Path.Combine(exeDir, "default.k121")
         Form = New FormProceduraGuidata()
-        Form.inifile = Ini
         watch.Start()
         Form.Show()
         Application.DoEvents()
@@ -107,7 +111,10 @@ Public Class Harness
         Form.Close()
         watch.Stop()
         Form.Dispose()
-        Directory.Delete(Dir, True)
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+        Threading.Thread.CurrentThread.CurrentUICulture = culture
+        Environment.CurrentDirectory = Path.GetTempPath()
+        Directory.Delete(root, True)
     End Sub
 
 End Class
