@@ -695,6 +695,7 @@ Partial Public Class FormProceduraGuidata
                 buffO2 = New Byte() {}
                 buffO2 = mRtu.Write_Single_Register(24, CInt(outMa * 1000))
                 txtOutPercK121.BackColor = Color.Violet
+                Panel24.BackColor = Color.Violet
 
             Else
                 txtOutPercK121.ReadOnly = True
@@ -707,6 +708,7 @@ Partial Public Class FormProceduraGuidata
                 If tmpPerc > 105 Then tmpPerc = 105
                 txtOutPercK121.Text = String.Format("{0:0.0}", tmpPerc)
                 txtOutPercK121.BackColor = Color.LightSkyBlue
+                Panel24.BackColor = Color.LightSkyBlue
             End If
             pBarTestK121.Value = 100
 
