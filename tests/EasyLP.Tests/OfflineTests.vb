@@ -26,15 +26,10 @@ Public Class OfflineTests
 
     <Fact>
     Public Sub EmptySensorSectionShowsIniError()
-        Dim h As Harness = Nothing
-        Try
-            h = New Harness(Sub(ini) File.WriteAllText(ini, File.ReadAllText(ini).Replace("[SENSORS-T121]", "[SENSORS-T121]" & vbCrLf & "[UNUSED]")))
-        Catch ex As ArgumentOutOfRangeException
-            ' Load goes on to select the first sensor of the empty list, as the program does.
-        End Try
-        Dim shown As List(Of String) = If(h IsNot Nothing, h.Messages, Nothing)
-        Assert.True(h Is Nothing OrElse shown.Contains(Global.EasyLP.My.Resources.ErroreIni))
-        If h IsNot Nothing Then h.Dispose()
+        Using h As New Harness(Sub(ini) File.WriteAllText(ini, File.ReadAllText(ini).Replace("[SENSORS-T121]", "[SENSORS-T121]" & vbCrLf & "[UNUSED]")))
+            Assert.Contains(Global.EasyLP.My.Resources.ErroreIni, h.Messages)
+            Assert.Empty(h.Form.Inpt_type.Items)
+        End Using
     End Sub
 
     <Fact>
