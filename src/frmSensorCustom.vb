@@ -135,7 +135,8 @@ Public Class frmSensorCustom
                 Return False
             End If
         Next
-        If segs.Count = 0 OrElse (cjc AndAlso punti(dgvCJC).Count < 4) Then
+        Dim pc As List(Of Double()) = punti(dgvCJC)
+        If segs.Count = 0 OrElse (cjc AndAlso pc.Count < 4) Then
             owner.visualizzaMsgErrore(String.Format(My.Resources.errSegmentoCustom, 1, If(cjc, 4, grado + 1), If(cjc, 3, grado)))
             Return False
         End If
@@ -150,7 +151,7 @@ Public Class frmSensorCustom
         scalaymin = CSng(p.Min(Function(v) v(1)))
         scalaymax = CSng(p.Max(Function(v) v(1)))
         pcjc = Nothing
-        If cjc Then pcjc = New ArrayList(fit(punti(dgvCJC), 3).Select(Function(c) CSng(c)).ToArray())
+        If cjc Then pcjc = New ArrayList(fit(pc, 3).Select(Function(c) CSng(c)).ToArray())
         Return True
     End Function
 
