@@ -35,6 +35,8 @@ Public Class Harness
         FormProceduraGuidata.defaultT120INI = Path.Combine(exeDir, "default.t120")
         FormProceduraGuidata.defaultK120INI = Path.Combine(exeDir, "default.k120rtd")
         FormProceduraGuidata.defaultK121INI = Path.Combine(exeDir, "default.k121")
+        ' Mono's file dialog opens the Desktop folder and, where it is missing, waits on a warning box.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Form = New FormProceduraGuidata()
         watch.Start()
         Form.Show()
