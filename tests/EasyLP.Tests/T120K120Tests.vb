@@ -29,6 +29,7 @@ Public Class T120K120Tests
             Dim offset As TextBox = C(Of TextBox)(h, "txtOffset" & m)
             Dim inizio As TextBox = C(Of TextBox)(h, "txtInizioScala" & m)
             Dim fine As TextBox = C(Of TextBox)(h, "txtFineScala" & m)
+            Assert.Equal({sensore.Left, sensore.Left}, {unita.Left, nfili.Left})
             Assert.Equal(2, nfili.SelectedIndex)
             Assert.Equal("100.0", fine.Text)
 
