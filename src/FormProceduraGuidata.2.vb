@@ -381,12 +381,11 @@ Partial Public Class FormProceduraGuidata
             ' port list no longer refreshes under the selection.
             If checkConnected(cmbModbusCom.SelectedItem) Then
                 Timer1.Stop()
-                visualizzaMsg(My.Resources.ConnessoT121)
+                setStatoConnesso()
                 stato = 5
                 nuovaTab()
                 btnAvanti.Enabled = True
                 btnIndietro.Enabled = True
-                txtStato.Text = My.Resources.StConnessoT121 + String.Format(" SN : {0}{1}", toHexString(snc(0)), toHexString(snc(1)))
             Else
                 visualizzaMsg(My.Resources.NonConnessoT121)
                 txtStato.Text = My.Resources.StNonConnesso

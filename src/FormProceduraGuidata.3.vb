@@ -648,8 +648,8 @@ Partial Public Class FormProceduraGuidata
 
         Dim typestr As String = INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyType, "")
         Dim type As Integer = CInt(typestr)
-        Dim smaxs As Double = CDbl(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMin, ""))
-        Dim smins As Double = CDbl(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMax, ""))
+        Dim smaxs As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMin, "")))
+        Dim smins As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMax, "")))
         ' The limits from the settings file are in °C. They are converted only for temperature
         ' types shown in °F, so the dialog checks them in the unit on screen.
         If type = 1 Or type = 2 Or type = 3 Then

@@ -195,11 +195,6 @@ Partial Public Class FormProceduraGuidata
                 values(1) = setInt(CInt(Decimal.Round(CDec(fscala * 10.0), 0)))
             End If
 
-            ' This assignment runs after the branch above, so the values it writes are the ones
-            ' sent.
-            values(0) = setInt(CInt(Decimal.Round(CDec(nscala * 10.0), 0)))
-            values(1) = setInt(CInt(Decimal.Round(CDec(fscala * 10.0), 0)))
-
             'altre configurazioni
             values(2) = cmbTestJ3open.SelectedIndex * 2048 + cmbOutInv.SelectedIndex * 1024 + cmbCJC.SelectedIndex * 512 + cmbOutOver.SelectedIndex * 128 + cmbOutFault.SelectedIndex * 64
 
@@ -441,7 +436,7 @@ Partial Public Class FormProceduraGuidata
             rv1_dev = mRtu.Read_Holding_Registers(273, 1)
 
             pBar1.Value = 30
-            If (rv1.Length = 0) Then
+            If (rv1_dev.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbus = False
                 Exit Function
@@ -451,7 +446,7 @@ Partial Public Class FormProceduraGuidata
             rv2 = mRtu.Read_Holding_Registers(35, 2)
 
             pBar1.Value = 40
-            If (rv1.Length = 0) Then
+            If (rv2.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbus = False
                 Exit Function
@@ -461,7 +456,7 @@ Partial Public Class FormProceduraGuidata
             rv3 = mRtu.Read_Holding_Registers(0, 1)
 
             pBar1.Value = 60
-            If (rv1.Length = 0) Then
+            If (rv3.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbus = False
                 Exit Function
@@ -475,9 +470,11 @@ Partial Public Class FormProceduraGuidata
             ' These masks mirror the packing in getDatiXmodbus. Each one is divided back down to 0
             ' or 1.
             setStato11((rv1(2) And &H800) \ &H800, (rv1(2) And &H400) \ &H400, (rv1(2) And &H80) \ &H80, (rv1(2) And &H40) \ &H40, rv1(3))
-            ' Dividing by 10 undoes the tenths scaling, so 1500 shows as 150.0. getFloat reads the
-            ' offset back from registers 4 and 5.
-            setStato10(rv1_dev(0) Mod &H100, 0, toInt(rv1(0)) / 10, toInt(rv1(1)) / 10, getFloat(rv1, 4), (rv1(2) And &H200) \ &H200, (rv1(2) And &H100) \ &H100, False)
+            ' Input types 6 and 7 (high byte of register 273) hold the scale in whole units, the
+            ' others in tenths, so 1500 shows as 150.0. getFloat reads the offset back from
+            ' registers 4 and 5.
+            Dim decimi As Integer = If(rv1_dev(0) \ 256 = 6 Or rv1_dev(0) \ 256 = 7, 1, 10)
+            setStato10(rv1_dev(0) Mod &H100, 0, toInt(rv1(0)) / decimi, toInt(rv1(1)) / decimi, getFloat(rv1, 4), (rv1(2) And &H200) \ &H200, (rv1(2) And &H100) \ &H100, False)
             pBar1.Value = 100
             ' On success the port is closed here. On failure endRcvModbusErr closes it.
             mCom.Serial_Close()
@@ -547,7 +544,7 @@ Partial Public Class FormProceduraGuidata
             rv1_dev = mRtu.Read_Holding_Registers(273, 1)
 
             pBar1.Value = 30
-            If (rv1.Length = 0) Then
+            If (rv1_dev.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbusK121 = False
                 Exit Function
@@ -557,7 +554,7 @@ Partial Public Class FormProceduraGuidata
             rv2 = mRtu.Read_Holding_Registers(35, 2)
 
             pBar1.Value = 40
-            If (rv1.Length = 0) Then
+            If (rv2.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbusK121 = False
                 Exit Function
@@ -567,7 +564,7 @@ Partial Public Class FormProceduraGuidata
             rv3 = mRtu.Read_Holding_Registers(0, 1)
 
             pBar1.Value = 60
-            If (rv1.Length = 0) Then
+            If (rv3.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbusK121 = False
                 Exit Function
@@ -627,7 +624,7 @@ Partial Public Class FormProceduraGuidata
             rv2 = mRtu.Read_Holding_Registers(35, 2)
 
             pBar1.Value = 40
-            If (rv1.Length = 0) Then
+            If (rv2.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbusT120 = False
                 Exit Function
@@ -637,7 +634,7 @@ Partial Public Class FormProceduraGuidata
             rv3 = mRtu.Read_Holding_Registers(0, 1)
 
             pBar1.Value = 60
-            If (rv1.Length = 0) Then
+            If (rv3.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbusT120 = False
                 Exit Function
@@ -689,7 +686,7 @@ Partial Public Class FormProceduraGuidata
             rv2 = mRtu.Read_Holding_Registers(35, 2)
 
             pBar1.Value = 40
-            If (rv1.Length = 0) Then
+            If (rv2.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbusK120 = False
                 Exit Function
@@ -699,7 +696,7 @@ Partial Public Class FormProceduraGuidata
             rv3 = mRtu.Read_Holding_Registers(0, 1)
 
             pBar1.Value = 60
-            If (rv1.Length = 0) Then
+            If (rv3.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbusK120 = False
                 Exit Function
@@ -710,7 +707,7 @@ Partial Public Class FormProceduraGuidata
             rv4 = mRtu.Read_Holding_Registers(28, 1)
 
             pBar1.Value = 80
-            If (rv1.Length = 0) Then
+            If (rv4.Length = 0) Then
                 endRcvModbusErr(Nothing, sh)
                 rcvModbusK120 = False
                 Exit Function

@@ -144,6 +144,7 @@ Partial Public Class FormProceduraGuidata
                 txtCJC.Visible = True
                 lblCJCtest.Visible = True
                 lblCJCUnit.Visible = True
+                cmbTestTempUnit.Visible = True
                 If cmbTestTempUnit.SelectedIndex = 0 Then
                     ' The cold-junction register counts 256 per degree, so 6400 shows as 25.0 °C.
                     txtCJC.Text = String.Format("{0:0.0}", toInt(bTemp(0)) / 256)

@@ -553,9 +553,10 @@ Partial Public Class FormProceduraGuidata
         Dim versione As Version = Nothing
         If Not visualizzaConfermaMsg(My.Resources.checkVersione) Then Return
         Dim link As String = ""
+        Dim xr As XmlTextReader = Nothing
         Try
             Dim updateXmlUrl As String = INI_LEGGI(inifile, sezGenerale, keyUpdate, "")
-            Dim xr As New XmlTextReader(updateXmlUrl)
+            xr = New XmlTextReader(updateXmlUrl)
             xr.DtdProcessing = DtdProcessing.Prohibit
             xr.MoveToContent()
             Dim sel As String = ""
@@ -591,6 +592,7 @@ Partial Public Class FormProceduraGuidata
                 visualizzaMsg(My.Resources.versioneAggiornata)
             End If
         Catch ex As Exception
+            If xr IsNot Nothing Then xr.Close()
             visualizzaMsgErrore(My.Resources.Aggiornamento)
         End Try
 
@@ -794,6 +796,7 @@ Partial Public Class FormProceduraGuidata
         Dim img As Image = Image.FromFile(logo)
         Dim fr As New frmReport(ds, wkdir, img)
         fr.ShowDialog()
+        fr.Dispose()
         img.Dispose()
 
     End Sub

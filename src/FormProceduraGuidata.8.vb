@@ -610,6 +610,7 @@ Partial Public Class FormProceduraGuidata
                 txtCJCK121.Visible = True
                 lblCJCtestK121.Visible = True
                 lblCJCUnitK121.Visible = True
+                cmbTestTempUnitK121.Visible = True
                 If cmbTestTempUnitK121.SelectedIndex = 0 Then
                     txtCJCK121.Text = String.Format("{0:0.0}", toInt(bTemp(0)) / 256)
                 Else

@@ -334,10 +334,10 @@ Partial Public Class FormProceduraGuidata
 
             Try
                 ' The target is always named logo.bmp and overwrites any old file. If the copy
-                ' throws, the old logo stays in place.
+                ' throws, the old logo stays in place and the error is shown.
                 IO.File.Copy(fn, IO.Path.Combine(IO.Path.GetDirectoryName(inifile), "logo.bmp"), True)
             Catch ex As Exception
-
+                visualizzaMsgErrore(ex.Message)
             End Try
         End If
 

@@ -127,6 +127,7 @@ Public Class frmOffset
 
             Timer1.Start()
         Catch ex As Exception
+            If mSer.Serial_isOpen Then mSer.Serial_Close()
             FormProceduraGuidata.visualizzaMsg(My.Resources.errReadRRtd)
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
             Me.Hide()
@@ -192,7 +193,7 @@ Public Class frmOffset
 
             mSer.Serial_Close()
         Catch ex As Exception
-
+            If mSer.Serial_isOpen Then mSer.Serial_Close()
         End Try
     End Sub
 

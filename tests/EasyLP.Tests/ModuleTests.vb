@@ -111,6 +111,20 @@ Public Class ModuleTests
             h.Click(h.Form.btnLoadS311A)
             Assert.Equal("50.0", C(Of TextBox)(h, fine).Text)
             Assert.Equal(2, C(Of ComboBox)(h, filter).SelectedIndex)
+            If m = "T121" Then
+                ' A type 6 input keeps its scale in whole units, in the module and read back.
+                h.Click(h.Form.btnAvanti)
+                h.Form.Inpt_type.SelectedItem = "Voltage"
+                h.Click(h.Form.btnAvanti)
+                h.Click(h.Form.btnAvanti)
+                h.Click(h.Form.Btn_InviaCfg)
+                Assert.Equal(New Integer() {65536 - 100, 1000}, r.Skip(256).Take(2).ToArray())
+                C(Of TextBox)(h, fine).Text = "0.0"
+                h.Click(h.Form.btnTornaMenuCfg)
+                h.Click(h.Form.btnModCfg)
+                h.Click(h.Form.btnLoadS311A)
+                Assert.Equal("1000.0", C(Of TextBox)(h, fine).Text)
+            End If
         End Using
     End Sub
 
@@ -130,7 +144,7 @@ Public Class ModuleTests
     End Sub
 
     <Fact>
-    Public Sub MillivoltScaleShowsSignedTenths()
+    Public Sub MillivoltScaleShowsSignedTenthsAndAThermocoupleItsUnitList()
         Using mp As New ModuleOnPort("T121"), h As New Harness()
             mp.Sim.Regs(273) = 4 * 256 + 20
             mp.Sim.Regs(256) = 65536 - 100
@@ -140,6 +154,10 @@ Public Class ModuleTests
             h.Pump(5000, Function() h.Form.lblTestInizioScala.Text.EndsWith(" mV"))
             Assert.EndsWith(": -10.0 mV", h.Form.lblTestInizioScala.Text)
             Assert.EndsWith(": 12.3 mV", h.Form.lblTestFondoScala.Text)
+            Assert.False(h.Form.cmbTestTempUnit.Visible)
+            mp.Sim.Regs(273) = 3 * 256 + 10
+            h.Pump(5000, Function() h.Form.lblTestFondoScala.Text.EndsWith(" °C"))
+            Assert.True(h.Form.cmbTestTempUnit.Visible)
         End Using
     End Sub
 
@@ -215,6 +233,15 @@ Public Class ModuleTests
             Assert.Contains(Global.EasyLP.My.Resources.ccRTD, h.Messages)
             Assert.Equal(0.0F, mp.Sim.GetFloat(41))
             Assert.Equal("1.25", C(Of TextBox)(h, n(2)).Text)
+            ' A poll with no answer ends the dialog and releases the port.
+            Dim polled As frmOffset = Nothing
+            h.OnDialog(Of frmOffset)(Sub(d)
+                                         polled = d
+                                         mp.Halt()
+                                     End Sub)
+            h.Click(C(Of Button)(h, n(1)))
+            Assert.Contains(Global.EasyLP.My.Resources.errReadRRtd, h.Messages)
+            Assert.False(GetType(frmOffset).GetField("mSer", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(polled).Serial_isOpen())
         End Using
     End Sub
 
