@@ -458,17 +458,17 @@ Partial Public Class FormProceduraGuidata
     End Function
 
     ''' <summary>
-    ''' Picks the message by device: 0 uses sendErr, 1 the T120 message, 2 the K120 message, and any
+    ''' Picks the message by device: the T121 uses sendErr, the T120 and K120 their own messages, and any
     ''' other value the K121 message.
     ''' </summary>
     Private Sub endSendModbusErr(ByVal ex As Exception, ByVal sh As Boolean)
         If mCom.Serial_isOpen Then mCom.Serial_Close()
         If sh Then
-            If device = 0 Then
+            If device = eDevice.Device_T121 Then
                 visualizzaMsgErrore(My.Resources.sendErr)
-            ElseIf device = 1 Then
+            ElseIf device = eDevice.Device_T120 Then
                 visualizzaMsgErrore(My.Resources.sendErrT120)
-            ElseIf device = 2 Then
+            ElseIf device = eDevice.Device_K120 Then
                 visualizzaMsgErrore(My.Resources.sendErrK120)
             Else
                 visualizzaMsgErrore(My.Resources.sendErrK121)
@@ -482,11 +482,11 @@ Partial Public Class FormProceduraGuidata
     ''' </summary>
     Private Sub endSendModbusErrFile(ByVal ex As Exception, ByVal sh As Boolean, ByVal fn As String)
         If mCom.Serial_isOpen Then mCom.Serial_Close()
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             visualizzaMsgErrore(My.Resources.sendErrFileT121 & fn)
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             visualizzaMsgErrore(My.Resources.sendErrT120)
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             visualizzaMsgErrore(My.Resources.sendErrK120)
         Else
             visualizzaMsgErrore(My.Resources.sendErrFileK121 & fn)

@@ -762,7 +762,7 @@ Partial Public Class FormProceduraGuidata
         btnAvanti.Enabled = False
         btnIndietro.Enabled = True
 
-        device = 3
+        device = eDevice.Device_K121
         customDevice()
         setStatoOffline()
 

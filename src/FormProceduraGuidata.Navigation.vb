@@ -212,13 +212,13 @@ Partial Public Class FormProceduraGuidata
                 ' The high byte of register 0 identifies the module model, and register 1 is kept
                 ' as fw. Only these four codes set device; any other reply returns False.
                 If reply(0) \ 256 = &H38 Then
-                    device = 0
+                    device = eDevice.Device_T121
                 ElseIf reply(0) \ 256 = &H27 Then
-                    device = 1
+                    device = eDevice.Device_T120
                 ElseIf reply(0) \ 256 = &H24 Then
-                    device = 2
+                    device = eDevice.Device_K120
                 ElseIf reply(0) \ 256 = &H3E Then
-                    device = 3
+                    device = eDevice.Device_K121
                 End If
                 If Not device = -1 Then
                     ' Registers 35 and 36 are shown, hex-formatted, as the serial number in the
@@ -322,13 +322,13 @@ Partial Public Class FormProceduraGuidata
     End Sub
 
     Private Sub setStatoConnesso()
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             visualizzaMsg(My.Resources.ConnessoT121)
             txtStato.Text = My.Resources.StConnessoT121 + String.Format(" SN : {0}{1}", toHexString(snc(0)), toHexString(snc(1)))
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             visualizzaMsg(My.Resources.ConnessoT120)
             txtStato.Text = My.Resources.StConnessoT120 + String.Format(" SN : {0}{1}", toHexString(snc(0)), toHexString(snc(1)))
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             visualizzaMsg(My.Resources.ConnessoK120)
             txtStato.Text = My.Resources.StConnessoK120 + String.Format(" SN : {0}{1}", toHexString(snc(0)), toHexString(snc(1)))
         Else
@@ -341,11 +341,11 @@ Partial Public Class FormProceduraGuidata
     ''' Shows the chosen model beside the program's name in the window's title.
     ''' </summary>
     Private Sub customDevice()
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             Me.Text = My.Application.Info.ProductName + " - " + My.Resources.rpInfoTipoModuloT121
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             Me.Text = My.Application.Info.ProductName + " - " + My.Resources.rpInfoTipoModuloT120
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             Me.Text = My.Application.Info.ProductName + " - " + My.Resources.rpInfoTipoModuloK120
         Else
             Me.Text = My.Application.Info.ProductName + " - " + My.Resources.rpInfoTipoModuloK121
@@ -353,11 +353,11 @@ Partial Public Class FormProceduraGuidata
     End Sub
 
     Private Sub setStatoOffline()
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             txtStato.Text = My.Resources.StOffline + " " + My.Resources.rpInfoTipoModuloT121
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             txtStato.Text = My.Resources.StOffline + " " + My.Resources.rpInfoTipoModuloT120
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             txtStato.Text = My.Resources.StOffline + " " + My.Resources.rpInfoTipoModuloK120
         Else
             txtStato.Text = My.Resources.StOffline + " " + My.Resources.rpInfoTipoModuloK121
@@ -366,7 +366,7 @@ Partial Public Class FormProceduraGuidata
 
     ''' <summary>
     ''' Forward moves through the pages by stato. Pages 10-11, 13-14, 16-17 and 19-20 are the two
-    ''' editing pages for devices 0, 1, 2 and 3. Forward from the second page goes to page 8, and
+    ''' editing pages of the T121, T120, K120 and K121. Forward from the second page goes to page 8, and
     ''' Back from 8 returns to that device's second page.
     ''' </summary>
     Private Sub btnAvanti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAvanti.Click
@@ -396,17 +396,17 @@ Partial Public Class FormProceduraGuidata
             btnAvanti.Enabled = False
             btnIndietro.Enabled = True
         ElseIf stato = 9 Then
-            If device = 0 Then
+            If device = eDevice.Device_T121 Then
                 stato = 10
                 nuovaTab()
                 btnAvanti.Enabled = True
                 btnIndietro.Enabled = True
-            ElseIf device = 1 Then
+            ElseIf device = eDevice.Device_T120 Then
                 stato = 13
                 nuovaTab()
                 btnAvanti.Enabled = True
                 btnIndietro.Enabled = True
-            ElseIf device = 2 Then
+            ElseIf device = eDevice.Device_K120 Then
                 stato = 16
                 nuovaTab()
                 btnAvanti.Enabled = True
@@ -509,11 +509,11 @@ Partial Public Class FormProceduraGuidata
             btnIndietro.Enabled = True
 
         ElseIf stato = 8 Then
-            If device = 0 Then
+            If device = eDevice.Device_T121 Then
                 stato = 11
-            ElseIf device = 1 Then
+            ElseIf device = eDevice.Device_T120 Then
                 stato = 14
-            ElseIf device = 2 Then
+            ElseIf device = eDevice.Device_K120 Then
                 stato = 17
             Else
                 stato = 20
@@ -608,7 +608,7 @@ Partial Public Class FormProceduraGuidata
     End Sub
 
     ''' <summary>
-    ''' Offline choice of T121: sets device 0 without any connection and shows the module type in
+    ''' Offline choice of T121: sets device to Device_T121 without any connection and shows the module type in
     ''' the status box.
     ''' </summary>
     Private Sub btnT121_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnT121.Click
@@ -616,7 +616,7 @@ Partial Public Class FormProceduraGuidata
         nuovaTab()
         btnAvanti.Enabled = False
         btnIndietro.Enabled = True
-        device = 0
+        device = eDevice.Device_T121
         customDevice()
         setStatoOffline()
     End Sub
@@ -626,7 +626,7 @@ Partial Public Class FormProceduraGuidata
         nuovaTab()
         btnAvanti.Enabled = False
         btnIndietro.Enabled = True
-        device = 1
+        device = eDevice.Device_T120
         customDevice()
         setStatoOffline()
     End Sub
@@ -636,7 +636,7 @@ Partial Public Class FormProceduraGuidata
         nuovaTab()
         btnAvanti.Enabled = False
         btnIndietro.Enabled = True
-        device = 2
+        device = eDevice.Device_K120
         customDevice()
         setStatoOffline()
     End Sub
@@ -764,11 +764,11 @@ Partial Public Class FormProceduraGuidata
     ''' </summary>
     Private Sub btnNuovaCfg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNuovaCfg.Click
         Try
-            If device = 0 Then
+            If device = eDevice.Device_T121 Then
                 loadCfgDaFile(FormProceduraGuidata.defaultT121INI)
-            ElseIf device = 1 Then
+            ElseIf device = eDevice.Device_T120 Then
                 loadCfgDaFileT120(FormProceduraGuidata.defaultT120INI)
-            ElseIf device = 2 Then
+            ElseIf device = eDevice.Device_K120 Then
                 loadCfgDaFileK120(FormProceduraGuidata.defaultK120INI)
             Else
                 loadCfgDaFileK121(FormProceduraGuidata.defaultK121INI)
@@ -794,19 +794,19 @@ Partial Public Class FormProceduraGuidata
     ''' Back from the test page stops it.
     ''' </summary>
     Private Sub btnTestCfg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestCfg.Click
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             stato = 12
             nuovaTab()
             btnIndietro.Enabled = True
             btnAvanti.Enabled = False
             setStartTest()
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             stato = 15
             nuovaTab()
             btnIndietro.Enabled = True
             btnAvanti.Enabled = False
             setStartTestT120()
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             stato = 18
             nuovaTab()
             btnIndietro.Enabled = True
@@ -851,7 +851,7 @@ Partial Public Class FormProceduraGuidata
     ''' </summary>
     Private Sub btnLoadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFile.Click
         Try
-            If device = 0 Then
+            If device = eDevice.Device_T121 Then
                 Dim dlg As New OpenFileDialog
                 dlg.CheckFileExists = True
                 dlg.Multiselect = False
@@ -866,7 +866,7 @@ Partial Public Class FormProceduraGuidata
                     btnIndietro.Enabled = True
                     btnAvanti.Enabled = False
                 End If
-            ElseIf device = 1 Then
+            ElseIf device = eDevice.Device_T120 Then
                 Dim dlg As New OpenFileDialog
                 dlg.CheckFileExists = True
                 dlg.Multiselect = False
@@ -881,7 +881,7 @@ Partial Public Class FormProceduraGuidata
                     btnIndietro.Enabled = True
                     btnAvanti.Enabled = False
                 End If
-            ElseIf device = 2 Then
+            ElseIf device = eDevice.Device_K120 Then
                 Dim dlg As New OpenFileDialog
                 dlg.CheckFileExists = True
                 dlg.Multiselect = False
@@ -924,21 +924,21 @@ Partial Public Class FormProceduraGuidata
     ''' </summary>
     Private Sub btnLoadS311A_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadS311A.Click
         pBar2.Visible = True
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             If rcvModbus(pBar2, True) Then
                 stato = 9
                 nuovaTab()
                 btnIndietro.Enabled = True
                 btnAvanti.Enabled = True
             End If
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             If rcvModbusT120(pBar2, True) Then
                 stato = 9
                 nuovaTab()
                 btnIndietro.Enabled = True
                 btnAvanti.Enabled = True
             End If
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             If rcvModbusK120(pBar2, True) Then
                 stato = 9
                 nuovaTab()
@@ -965,15 +965,15 @@ Partial Public Class FormProceduraGuidata
     End Sub
 
     Private Sub btnSendS311A_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendS311A.Click
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             pBar3.Visible = True
             sendModbus(pBar3, True)
             pBar3.Visible = False
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             pBar3.Visible = True
             sendModbusT120(pBar3, True)
             pBar3.Visible = False
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             pBar3.Visible = True
             sendModbusK120(pBar3, True)
             pBar3.Visible = False

@@ -322,11 +322,11 @@ Partial Public Class FormProceduraGuidata
     ''' </summary>
     Private Sub endRcvTest()
         If mCom.Serial_isOpen Then mCom.Serial_Close()
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             visualizzaMsgErrore(My.Resources.NonConnessoT121)
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             visualizzaMsgErrore(My.Resources.NonConnessoT120)
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             visualizzaMsgErrore(My.Resources.NonConnessoK120)
         Else
             visualizzaMsgErrore(My.Resources.NonConnessoK121)
@@ -783,11 +783,11 @@ Partial Public Class FormProceduraGuidata
     ''' </summary>
     Private Sub showReport()
         Dim ds As New clsReportT121
-        If device = 0 Then
+        If device = eDevice.Device_T121 Then
             buildReportT121(ds)
-        ElseIf device = 1 Then
+        ElseIf device = eDevice.Device_T120 Then
             buildReportT120(ds)
-        ElseIf device = 2 Then
+        ElseIf device = eDevice.Device_K120 Then
             buildReportK120(ds)
         Else
             buildReportK121(ds)
