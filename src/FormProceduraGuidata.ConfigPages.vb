@@ -844,26 +844,26 @@ Partial Public Class FormProceduraGuidata
 
 #Region "Caricamento da file CFG"
     Private Sub loadCfgDaFile(ByVal f As String)
-        Dim s, b, n, of2, s5, se1, f3, fz, se2 As Integer
-        Dim o As Single
-        Dim i0, i1 As Single
+        Dim ts, unit, nfili, giunto, outmode, outscale, filter, j3open, fault As Integer
+        Dim offset As Single
+        Dim inizioScala, fineScala As Single
         'LEGGO OFFSET
-        s = CInt(INI_LEGGI(f, sezGenerale, keySensor, ""))
-        b = CInt(INI_LEGGI(f, sezGenerale, keyUnitSensor, ""))
-        n = CInt(INI_LEGGI(f, sezGenerale, keyNfili, ""))
-        o = CSng(INI_LEGGI(f, sezGenerale, keyOffset, ""))
-        i0 = CSng((INI_LEGGI(f, sezGenerale, keyInizioScala, "")))
-        i1 = CSng(INI_LEGGI(f, sezGenerale, keyFondoScala, ""))
-        of2 = CInt(INI_LEGGI(f, sezGenerale, keyCJC, ""))
-        s5 = CInt(INI_LEGGI(f, sezGenerale, keyOutInv, ""))
-        se1 = CInt(INI_LEGGI(f, sezGenerale, keyOutOver, ""))
-        se2 = CInt(INI_LEGGI(f, sezGenerale, keyOutFault, ""))
-        f3 = CInt(INI_LEGGI(f, sezGenerale, keyFilter, ""))
-        fz = CInt(INI_LEGGI(f, sezGenerale, keyJ3open, ""))
+        ts = CInt(INI_LEGGI(f, sezGenerale, keySensor, ""))
+        unit = CInt(INI_LEGGI(f, sezGenerale, keyUnitSensor, ""))
+        nfili = CInt(INI_LEGGI(f, sezGenerale, keyNfili, ""))
+        offset = CSng(INI_LEGGI(f, sezGenerale, keyOffset, ""))
+        inizioScala = CSng(INI_LEGGI(f, sezGenerale, keyInizioScala, ""))
+        fineScala = CSng(INI_LEGGI(f, sezGenerale, keyFondoScala, ""))
+        giunto = CInt(INI_LEGGI(f, sezGenerale, keyCJC, ""))
+        outmode = CInt(INI_LEGGI(f, sezGenerale, keyOutInv, ""))
+        outscale = CInt(INI_LEGGI(f, sezGenerale, keyOutOver, ""))
+        fault = CInt(INI_LEGGI(f, sezGenerale, keyOutFault, ""))
+        filter = CInt(INI_LEGGI(f, sezGenerale, keyFilter, ""))
+        j3open = CInt(INI_LEGGI(f, sezGenerale, keyJ3open, ""))
         ' ohmType12 is False, so the sensor is always selected by its code from the file.
-        setStato10(s, b, i0, i1, o, of2, n, False)
-        ' setStato11 takes j3open first, so fz comes before the output settings.
-        setStato11(fz, s5, se1, se2, f3)
+        setStato10(ts, unit, inizioScala, fineScala, offset, giunto, nfili, False)
+        ' setStato11 takes j3open first, before the output settings.
+        setStato11(j3open, outmode, outscale, fault, filter)
 
         ' A file holds no serial number, so the serial shows as "00000000". The tag is looked up,
         ' and any edit is saved, under that key.

@@ -7,92 +7,92 @@ Partial Public Class FormProceduraGuidata
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Reads the keys saveCfgFileK121 writes and applies them through setSTATO19 and setSTATO20,
-    ''' then setSTATO9. Here ab is the CJC value, in the slot where the T120 and K120 loaders pass
+    ''' Reads the keys saveCfgFileK121 writes and applies them through setStato19 and setStato20,
+    ''' then setStato9. Here giunto is the CJC value, in the slot where the T120 and K120 loaders pass
     ''' the input filter.
     ''' </summary>
     Private Sub loadCfgDaFileK121(ByVal f As String)
-        Dim a, sennumfili As Integer
+        Dim ts, sennumfili As Integer
         Dim INIZIOSCALA, FONDOSCALA, OFFSETV As Single
-        Dim aa, ab, ac, ad, ae, af, ag As Integer
+        Dim unit, giunto, outmode, outscale, fault, filter, j3open As Integer
 
-        a = clsINI.INI_LEGGI(f, sezGenerale, keySensor, "")
-        aa = clsINI.INI_LEGGI(f, sezGenerale, keyUnitSensor, "")
+        ts = clsINI.INI_LEGGI(f, sezGenerale, keySensor, "")
+        unit = clsINI.INI_LEGGI(f, sezGenerale, keyUnitSensor, "")
 
         sennumfili = clsINI.INI_LEGGI(f, sezGenerale, keyNfili, "")
         OFFSETV = clsINI.INI_LEGGI(f, sezGenerale, keyOffset, "")
         INIZIOSCALA = clsINI.INI_LEGGI(f, sezGenerale, keyInizioScala, "")
         FONDOSCALA = clsINI.INI_LEGGI(f, sezGenerale, keyFondoScala, "")
-        ab = clsINI.INI_LEGGI(f, sezGenerale, keyCJC, "")
-        ac = clsINI.INI_LEGGI(f, sezGenerale, keyOutInv, "")
-        ad = clsINI.INI_LEGGI(f, sezGenerale, keyOutOver, "")
-        ae = clsINI.INI_LEGGI(f, sezGenerale, keyOutFault, "")
-        af = clsINI.INI_LEGGI(f, sezGenerale, keyFilter, "")
-        ag = clsINI.INI_LEGGI(f, sezGenerale, keyJ3open, "")
+        giunto = clsINI.INI_LEGGI(f, sezGenerale, keyCJC, "")
+        outmode = clsINI.INI_LEGGI(f, sezGenerale, keyOutInv, "")
+        outscale = clsINI.INI_LEGGI(f, sezGenerale, keyOutOver, "")
+        fault = clsINI.INI_LEGGI(f, sezGenerale, keyOutFault, "")
+        filter = clsINI.INI_LEGGI(f, sezGenerale, keyFilter, "")
+        j3open = clsINI.INI_LEGGI(f, sezGenerale, keyJ3open, "")
 
-        setSTATO19(a, aa, INIZIOSCALA, FONDOSCALA, OFFSETV, ab, sennumfili, False)
-        ' The sensor index passed here is read from Inpt_typeK121 after setSTATO19 has run, not
+        setStato19(ts, unit, INIZIOSCALA, FONDOSCALA, OFFSETV, giunto, sennumfili, False)
+        ' The sensor index passed here is read from Inpt_typeK121 after setStato19 has run, not
         ' from the file.
-        setSTATO20(Inpt_typeK121.SelectedIndex, ag, ac, ad, ae, af)
+        setStato20(Inpt_typeK121.SelectedIndex, j3open, outmode, outscale, fault, filter)
         Dim parStato9(1) As Integer
         parStato9(0) = 0
         parStato9(1) = 0
-        setSTATO9(0, parStato9, "")
+        setStato9(0, parStato9, "")
     End Sub
 
     ''' <summary>
     ''' Reads the keys saveCfgFileT120 writes. keyCJC and keyJ3open are not read.
     ''' </summary>
     Private Sub loadCfgDaFileT120(ByVal f As String)
-        Dim a, sennumfili As Integer
+        Dim ts, sennumfili As Integer
         Dim INIZIOSCALA, FONDOSCALA, OFFSETV As Single
-        Dim aa, ab, ac, ad, ae, af As Integer
+        Dim unit, inpfilter, outmode, outscale, fault, filter As Integer
 
-        a = clsINI.INI_LEGGI(f, sezGenerale, keySensor, "")
-        aa = clsINI.INI_LEGGI(f, sezGenerale, keyUnitSensor, "")
+        ts = clsINI.INI_LEGGI(f, sezGenerale, keySensor, "")
+        unit = clsINI.INI_LEGGI(f, sezGenerale, keyUnitSensor, "")
         sennumfili = clsINI.INI_LEGGI(f, sezGenerale, keyNfili, "")
         OFFSETV = clsINI.INI_LEGGI(f, sezGenerale, keyOffset, "")
         INIZIOSCALA = clsINI.INI_LEGGI(f, sezGenerale, keyInizioScala, "")
         FONDOSCALA = clsINI.INI_LEGGI(f, sezGenerale, keyFondoScala, "")
-        ab = clsINI.INI_LEGGI(f, sezGenerale, keyInputFilter, "")
-        ac = clsINI.INI_LEGGI(f, sezGenerale, keyOutInv, "")
-        ad = clsINI.INI_LEGGI(f, sezGenerale, keyOutOver, "")
-        ae = clsINI.INI_LEGGI(f, sezGenerale, keyOutFault, "")
-        af = clsINI.INI_LEGGI(f, sezGenerale, keyFilter, "")
+        inpfilter = clsINI.INI_LEGGI(f, sezGenerale, keyInputFilter, "")
+        outmode = clsINI.INI_LEGGI(f, sezGenerale, keyOutInv, "")
+        outscale = clsINI.INI_LEGGI(f, sezGenerale, keyOutOver, "")
+        fault = clsINI.INI_LEGGI(f, sezGenerale, keyOutFault, "")
+        filter = clsINI.INI_LEGGI(f, sezGenerale, keyFilter, "")
 
 
-        setSTATO13(a, aa, INIZIOSCALA, FONDOSCALA, OFFSETV, ab, sennumfili)
-        setSTATO14(ac, ad, ae, af)
+        setStato13(ts, unit, INIZIOSCALA, FONDOSCALA, OFFSETV, inpfilter, sennumfili)
+        setStato14(outmode, outscale, fault, filter)
         Dim parStato9(1) As Integer
         parStato9(0) = 0
         parStato9(1) = 0
-        setSTATO9(0, parStato9, "")
+        setStato9(0, parStato9, "")
     End Sub
 
     Private Sub loadCfgDaFileK120(ByVal f As String)
-        Dim a, sennumfili As Integer
+        Dim ts, sennumfili As Integer
         Dim INIZIOSCALA, FONDOSCALA, OFFSETV As Single
-        Dim aa, ab, ac, ad, ae, af As Integer
+        Dim unit, inpfilter, outmode, outscale, fault, filter As Integer
 
-        a = clsINI.INI_LEGGI(f, sezGenerale, keySensor, "")
-        aa = clsINI.INI_LEGGI(f, sezGenerale, keyUnitSensor, "")
+        ts = clsINI.INI_LEGGI(f, sezGenerale, keySensor, "")
+        unit = clsINI.INI_LEGGI(f, sezGenerale, keyUnitSensor, "")
         sennumfili = clsINI.INI_LEGGI(f, sezGenerale, keyNfili, "")
         OFFSETV = clsINI.INI_LEGGI(f, sezGenerale, keyOffset, "")
         INIZIOSCALA = clsINI.INI_LEGGI(f, sezGenerale, keyInizioScala, "")
         FONDOSCALA = clsINI.INI_LEGGI(f, sezGenerale, keyFondoScala, "")
-        ab = clsINI.INI_LEGGI(f, sezGenerale, keyInputFilter, "")
-        ac = clsINI.INI_LEGGI(f, sezGenerale, keyOutInv, "")
-        ad = clsINI.INI_LEGGI(f, sezGenerale, keyOutOver, "")
-        ae = clsINI.INI_LEGGI(f, sezGenerale, keyOutFault, "")
-        af = clsINI.INI_LEGGI(f, sezGenerale, keyFilter, "")
+        inpfilter = clsINI.INI_LEGGI(f, sezGenerale, keyInputFilter, "")
+        outmode = clsINI.INI_LEGGI(f, sezGenerale, keyOutInv, "")
+        outscale = clsINI.INI_LEGGI(f, sezGenerale, keyOutOver, "")
+        fault = clsINI.INI_LEGGI(f, sezGenerale, keyOutFault, "")
+        filter = clsINI.INI_LEGGI(f, sezGenerale, keyFilter, "")
 
 
-        setSTATO16(a, aa, INIZIOSCALA, FONDOSCALA, OFFSETV, ab, sennumfili, 0)
-        setSTATO17(ac, ad, ae, af)
+        setStato16(ts, unit, INIZIOSCALA, FONDOSCALA, OFFSETV, inpfilter, sennumfili, 0)
+        setStato17(outmode, outscale, fault, filter)
         Dim parStato9(1) As Integer
         parStato9(0) = 0
         parStato9(1) = 0
-        setSTATO9(0, parStato9, "")
+        setStato9(0, parStato9, "")
     End Sub
 
     ''' <summary>
