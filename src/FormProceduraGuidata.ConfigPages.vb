@@ -127,30 +127,30 @@ Partial Public Class FormProceduraGuidata
     End Function
 
     Private Sub checkScalaStato10()
-        Dim smaxs As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMin, "")))
-        Dim smins As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMax, "")))
+        Dim smins As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMin, "")))
+        Dim smaxs As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMax, "")))
 
         Dim xs As Double = CDbl(txtInizioScala.Text)
         Dim xf As Double = CDbl(txtFondoScala.Text)
-        ' smaxs holds the keyScaleMin value and smins the keyScaleMax value. If either end of the
-        ' scale falls outside that range, both ends are reset to the full range.
-        If xs < smaxs Or xs > smins Or xf < smaxs Or xf > smins Then
-            xs = smaxs
-            xf = smins
+        ' If either end of the scale falls outside the sensor's range, both ends are reset to the
+        ' full range.
+        If xs < smins Or xs > smaxs Or xf < smins Or xf > smaxs Then
+            xs = smins
+            xf = smaxs
             txtInizioScala.Text = String.Format("{0:0.0}", xs)
             txtFondoScala.Text = String.Format("{0:0.0}", xf)
         End If
     End Sub
 
     Private Sub checkScalaStato19()
-        Dim smaxs As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_typeK121.SelectedItem), keyScaleMin, "")))
-        Dim smins As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_typeK121.SelectedItem), keyScaleMax, "")))
+        Dim smins As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_typeK121.SelectedItem), keyScaleMin, "")))
+        Dim smaxs As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_typeK121.SelectedItem), keyScaleMax, "")))
 
         Dim xs As Double = CDbl(txtInizioScalaK121.Text)
         Dim xf As Double = CDbl(txtFondoScalaK121.Text)
-        If xs < smaxs Or xs > smins Or xf < smaxs Or xf > smins Then
-            xs = smaxs
-            xf = smins
+        If xs < smins Or xs > smaxs Or xf < smins Or xf > smaxs Then
+            xs = smins
+            xf = smaxs
             txtInizioScalaK121.Text = String.Format("{0:0.0}", xs)
             txtFondoScalaK121.Text = String.Format("{0:0.0}", xf)
         End If
@@ -648,18 +648,18 @@ Partial Public Class FormProceduraGuidata
 
         Dim typestr As String = INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyType, "")
         Dim type As Integer = CInt(typestr)
-        Dim smaxs As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMin, "")))
-        Dim smins As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMax, "")))
+        Dim smins As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMin, "")))
+        Dim smaxs As Double = CDbl(toStrFloat(INI_LEGGI(inifile, CStr(Inpt_type.SelectedItem), keyScaleMax, "")))
         ' The limits from the settings file are in °C. They are converted only for temperature
         ' types shown in °F, so the dialog checks them in the unit on screen.
         If type = 1 Or type = 2 Or type = 3 Then
             If cmbTempUnit.SelectedIndex = 1 Then
-                smaxs = toF(smaxs)
                 smins = toF(smins)
+                smaxs = toF(smaxs)
             End If
         End If
 
-        Dim f As New frmScala(CStr(cmbTempUnit.SelectedItem), CDbl(txtInizioScala.Text), CDbl(txtFondoScala.Text), 1, CSng(smaxs), CSng(smins))
+        Dim f As New frmScala(CStr(cmbTempUnit.SelectedItem), CDbl(txtInizioScala.Text), CDbl(txtFondoScala.Text), 1, CSng(smins), CSng(smaxs))
 
         If f.ShowDialog() = DialogResult.OK Then
             ' Temperature scales keep one decimal and the other input types keep two, matching the
