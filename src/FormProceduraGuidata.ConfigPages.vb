@@ -707,7 +707,7 @@ Partial Public Class FormProceduraGuidata
 
         Try
             ' Only the low byte of fw is shown. Example: 515 (0x0203) shows "3".
-            txtVersione.Text = String.Format("{0}", CInt(fw Mod 256))
+            txtVersione.Text = String.Format("{0}", fw Mod 256)
             ' The serial is two words, each padded to four hex digits. Example: 0x1A and 0xBEEF
             ' give "001ABEEF".
             txtNumSerie.Text = String.Format("{0}{1}", toHexString(sn(0)), toHexString(sn(1)))

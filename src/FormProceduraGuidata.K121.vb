@@ -649,8 +649,8 @@ Partial Public Class FormProceduraGuidata
 
                 txtValMisK121.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
                 lblValMisK121.Text = "uA"
-                lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(0) / 1))) + lblValMisK121.Text
-                lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(1) / 1))) + lblValMisK121.Text
+                lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0))) + lblValMisK121.Text
+                lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1))) + lblValMisK121.Text
                 txtCJCK121.Visible = False
                 lblCJCtestK121.Visible = False
                 lblCJCUnitK121.Visible = False
@@ -661,8 +661,8 @@ Partial Public Class FormProceduraGuidata
 
                 txtValMisK121.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
                 lblValMisK121.Text = "mV"
-                lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(0) / 1))) + lblValMisK121.Text
-                lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(1) / 1))) + lblValMisK121.Text
+                lblTestInizioScalaK121.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0))) + lblValMisK121.Text
+                lblTestFondoScalaK121.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1))) + lblValMisK121.Text
                 txtCJCK121.Visible = False
                 lblCJCtestK121.Visible = False
                 lblCJCUnitK121.Visible = False
@@ -693,7 +693,6 @@ Partial Public Class FormProceduraGuidata
                 outMa = (outPerc / 100 * 16) + 4
                 txtOutmAK121.Text = String.Format("{0:0.00}", outMa)
 
-                buffO2 = New Byte() {}
                 buffO2 = mRtu.Write_Single_Register(24, CInt(outMa * 1000))
                 txtOutPercK121.BackColor = Color.Violet
                 Panel24.BackColor = Color.Violet

@@ -355,7 +355,7 @@ Partial Public Class FormProceduraGuidata
     Private Function CRC_16(ByVal pintModbus As Integer(), ByVal len As Integer, ByVal mode As Integer) As Integer
 
         Dim Number As Long
-        Dim distribute As Long
+        Dim poly As Long
         Dim i As Integer
 
         Dim s1() As Byte
@@ -381,7 +381,7 @@ Partial Public Class FormProceduraGuidata
         Next i
         len2 = len * 2
         Number = 65535
-        distribute = 40961
+        poly = 40961
         ' Number starts at 16 bits and each step only shifts right or XORs with 16-bit values, so
         ' it never grows past 65535.
         For i = 0 To len2 - 1
@@ -391,13 +391,13 @@ Partial Public Class FormProceduraGuidata
                 valCarry = (Number And 1) <> 0
                 Number = Number \ 2
                 If valCarry Then
-                    Number = Number Xor distribute      'if the LSB was set XOR with the key
+                    Number = Number Xor poly      'if the LSB was set XOR with the key
                 End If
             Next j
         Next i
         ' The result is the same 16-bit value with the low byte in the low bits. The caller stores
         ' it as a plain register.
-        crc = (Number And 255) * 1 + (Number \ 256) * 256  'Number Hi*256 + Number Lo    
+        crc = (Number And 255) + (Number \ 256) * 256  'Number Hi*256 + Number Lo    
         CRC_16 = crc
 
     End Function

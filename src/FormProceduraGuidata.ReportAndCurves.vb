@@ -23,7 +23,7 @@ Partial Public Class FormProceduraGuidata
     Private Function toYscale(ByVal yv As Double, ByVal tt As Integer) As Integer
         Dim yvint As Integer
         ' tt is not used. CInt rounds halves to even, so 2.5 gives 2 and 3.5 gives 4.
-        yvint = CInt(yv * 1)
+        yvint = CInt(yv)
         Return (yvint)
     End Function
 

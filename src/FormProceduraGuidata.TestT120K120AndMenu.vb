@@ -33,7 +33,6 @@ Partial Public Class FormProceduraGuidata
             mRtu.Address = 1
             mRtu.Timeout = 300
             Dim dati1 As Integer()
-            dati1 = New Integer() {}
             ' The six registers 22..27 land in dati1(0..5). dati1(0..1) is a float, dati1(2) is
             ' register 24 (output), dati1(4) is register 26 (fault flags) and dati1(5) is register
             ' 27 (mode).
@@ -45,7 +44,6 @@ Partial Public Class FormProceduraGuidata
                 Return False
             End If
             Dim dati2 As Integer()
-            dati2 = New Integer() {}
             ' The six registers 37..42 land in dati2(0..5). Index 0 and 1 are the scale limits in
             ' tenths, 2 is a bit field, 3 is the filter index and 4..5 is a float.
             dati2 = mRtu.Read_Holding_Registers(37, 6)
@@ -112,7 +110,6 @@ Partial Public Class FormProceduraGuidata
                 Dim out As Double = ((outp / 100.0F) * 16.0F) + 4.0F
                 txtUscitamATK120.Text = String.Format("{0:0.00}", out)
                 Dim risposta As Byte()
-                risposta = New Byte() {}
                 risposta = mRtu.Write_Single_Register(24, out * 1000.0F)
                 txtUscitaPercTK120.BackColor = Color.Violet
                 pnlAutManTK120.BackColor = Color.Violet
@@ -195,7 +192,6 @@ Partial Public Class FormProceduraGuidata
             mRtu.Address = 1
             mRtu.Timeout = 300
             Dim dati1 As Integer()
-            dati1 = New Integer() {}
             dati1 = mRtu.Read_Holding_Registers(22, 6)
 
             pBarT120.Value = 50
@@ -204,7 +200,6 @@ Partial Public Class FormProceduraGuidata
                 Return False
             End If
             Dim dati2 As Integer()
-            dati2 = New Integer() {}
             dati2 = mRtu.Read_Holding_Registers(37, 6)
             pBarT120.Value = 60
             If dati2.Length = 0 Then
@@ -255,7 +250,6 @@ Partial Public Class FormProceduraGuidata
                 Dim out As Double = ((outp / 100.0F) * 16.0F) + 4.0F
                 txtUscitamATT120.Text = String.Format("{0:0.00}", out)
                 Dim risposta As Byte()
-                risposta = New Byte() {}
                 risposta = mRtu.Write_Single_Register(24, out * 1000.0F)
                 txtUscitaPercTT120.BackColor = Color.Violet
                 pnlTT120.BackColor = Color.Violet
@@ -347,7 +341,6 @@ Partial Public Class FormProceduraGuidata
             mRtu.Address = 1
             mRtu.Timeout = 300
             Dim dati1 As Integer()
-            dati1 = New Integer() {}
             dati1 = mRtu.Read_Holding_Registers(27, 1)
             If dati1.Length = 0 Then
                 endBtnAutMan()
@@ -363,7 +356,6 @@ Partial Public Class FormProceduraGuidata
                 flag = dati1(0) Or &H200
             End If
             Dim risposta As Byte()
-            risposta = New Byte() {}
             risposta = mRtu.Write_Single_Register(27, flag)
             mCom.Serial_Close()
             ' This runs after the write, so non-numeric text in txtOutPerc still lets the mode
@@ -386,7 +378,6 @@ Partial Public Class FormProceduraGuidata
             mRtu.Address = 1
             mRtu.Timeout = 300
             Dim dati1 As Integer()
-            dati1 = New Integer() {}
             dati1 = mRtu.Read_Holding_Registers(27, 1)
             If dati1.Length = 0 Then
                 endBtnAutMan()
@@ -400,7 +391,6 @@ Partial Public Class FormProceduraGuidata
                 flag = dati1(0) Or &H200
             End If
             Dim risposta As Byte()
-            risposta = New Byte() {}
             risposta = mRtu.Write_Single_Register(27, flag)
             mCom.Serial_Close()
             outpVal = CDbl(txtUscitaPercTT120.Text)
@@ -421,7 +411,6 @@ Partial Public Class FormProceduraGuidata
             mRtu.Address = 1
             mRtu.Timeout = 300
             Dim dati1 As Integer()
-            dati1 = New Integer() {}
             dati1 = mRtu.Read_Holding_Registers(27, 1)
             If dati1.Length = 0 Then
                 endBtnAutMan()
@@ -435,7 +424,6 @@ Partial Public Class FormProceduraGuidata
                 flag = dati1(0) Or &H200
             End If
             Dim risposta As Byte()
-            risposta = New Byte() {}
             risposta = mRtu.Write_Single_Register(27, flag)
             mCom.Serial_Close()
             outpVal = CDbl(txtUscitaPercTK120.Text)

@@ -187,8 +187,8 @@ Partial Public Class FormProceduraGuidata
                 txtValMis.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
                 lblValMis.Text = "uA"
                 ' The microamp scale registers are whole units and are not divided by 10.
-                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(0) / 1))) + lblValMis.Text
-                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(1) / 1))) + lblValMis.Text
+                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0))) + lblValMis.Text
+                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1))) + lblValMis.Text
                 txtCJC.Visible = False
                 lblCJCtest.Visible = False
                 lblCJCUnit.Visible = False
@@ -199,8 +199,8 @@ Partial Public Class FormProceduraGuidata
 
                 txtValMis.Text = String.Format("{0:0.0}", getFloat(analog_buff, 0)) ' scala 
                 lblValMis.Text = "mV"
-                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(0) / 1))) + lblValMis.Text
-                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(CInt(reg_buff(1) / 1))) + lblValMis.Text
+                lblTestInizioScala.Text = Label11.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(0))) + lblValMis.Text
+                lblTestFondoScala.Text = Label12.Text + " : " + String.Format("{0:0.0} ", toInt(reg_buff(1))) + lblValMis.Text
                 txtCJC.Visible = False
                 lblCJCtest.Visible = False
                 lblCJCUnit.Visible = False
@@ -236,7 +236,6 @@ Partial Public Class FormProceduraGuidata
                 outMa = (outPerc / 100 * 16) + 4
                 txtOutmA.Text = String.Format("{0:0.00}", outMa)
 
-                buffO2 = New Byte() {}
                 ' Register 24 takes microamps, so 12.00 mA is written as 12000.
                 buffO2 = mRtu.Write_Single_Register(24, CInt(outMa * 1000))
                 txtOutPerc.BackColor = Color.Violet
