@@ -399,17 +399,17 @@ Partial Public Class FormProceduraGuidata
         Dim stype As String = INI_LEGGI(inifile, Inpt_typeK121.SelectedItem, keyType, "")
         Dim itype As Integer = CInt(stype)
 
-        Dim swdefault As Double = toStrFloat(INI_LEGGI(inifile, Inpt_typeK121.SelectedItem, keyScaleMin, ""))
-        Dim omdefault As Double = toStrFloat(INI_LEGGI(inifile, Inpt_typeK121.SelectedItem, keyScaleMax, ""))
+        Dim smins As Double = toStrFloat(INI_LEGGI(inifile, Inpt_typeK121.SelectedItem, keyScaleMin, ""))
+        Dim smaxs As Double = toStrFloat(INI_LEGGI(inifile, Inpt_typeK121.SelectedItem, keyScaleMax, ""))
 
         ' INI defaults are converted with toF only when index 1 (°F) is selected for types 1 to 3.
         If (itype = 1 Or itype = 2 Or itype = 3) Then
             If cmbTempUnitK121.SelectedIndex = 1 Then
-                swdefault = toF(swdefault)
-                omdefault = toF(omdefault)
+                smins = toF(smins)
+                smaxs = toF(smaxs)
             End If
         End If
-        Dim f As frmScala = New frmScala(cmbTempUnitK121.SelectedItem, txtInizioScalaK121.Text, txtFondoScalaK121.Text, 1, swdefault, omdefault)
+        Dim f As frmScala = New frmScala(cmbTempUnitK121.SelectedItem, txtInizioScalaK121.Text, txtFondoScalaK121.Text, 1, smins, smaxs)
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If (itype = 1 Or itype = 2 Or itype = 3) Then
                 txtInizioScalaK121.Text = String.Format("{0:0.0}", f.x4)
@@ -776,99 +776,99 @@ Partial Public Class FormProceduraGuidata
         Dim ts As Integer = sensorsValueK121(Inpt_typeK121.SelectedIndex)
         Dim stype As String = Inpt_typeK121.SelectedItem
 
-        Dim pgradoX As Integer
-        Dim pgradoY As Integer
+        Dim decX As Integer
+        Dim decY As Integer
 
         Dim pminX As Single
         Dim pmaxX As Single
         Dim pminY As Single = -3276.8
         Dim pmaxY As Single = 3276.7
 
-        Dim punitX As String
         Dim punitY As String
+        Dim punitX As String
 
         If ts = 100 Then            ' mV
-            pgradoX = 3
-            pgradoY = 3
+            decX = 3
+            decY = 3
 
             pminX = -150
             pmaxX = 150
 
-            punitY = "mV"
             punitX = "mV"
+            punitY = "mV"
         ElseIf ts = 101 Then            ' standard RTD PT100
-            pgradoX = 2
-            pgradoY = 1
+            decX = 2
+            decY = 1
 
             pminX = 0
             pmaxX = 400
 
-            punitY = "Ohm"
-            punitX = "°C"
+            punitX = "Ohm"
+            punitY = "°C"
         ElseIf ts = 102 Then            ' standard RTD PT500
-            pgradoX = 2
-            pgradoY = 1
+            decX = 2
+            decY = 1
 
             pminX = 0
             pmaxX = 1800
 
-            punitY = "Ohm"
-            punitX = "°C"
+            punitX = "Ohm"
+            punitY = "°C"
         ElseIf ts = 103 Then            ' standard TC
-            pgradoX = 3
+            decX = 3
 
-            pgradoY = 1
+            decY = 1
             pminX = -150
             pmaxX = 150
 
-            punitY = "mV"
-            punitX = "°C"
+            punitX = "mV"
+            punitY = "°C"
         ElseIf ts = 104 Then            ' Potenziometro
-            pgradoX = 2
-            pgradoY = 2
+            decX = 2
+            decY = 2
 
             pminX = 0
             pmaxX = 100
 
-            punitY = "%"
             punitX = "%"
+            punitY = "%"
         ElseIf ts = 105 Then            ' Resistenza PT100
-            pgradoX = 2
-            pgradoY = 2
+            decX = 2
+            decY = 2
 
             pminX = 0
             pmaxX = 400
 
-            punitY = "Ohm"
             punitX = "Ohm"
+            punitY = "Ohm"
         ElseIf ts = 106 Then            ' Resistenza PT500
-            pgradoX = 2
-            pgradoY = 2
+            decX = 2
+            decY = 2
 
             pminX = 0
             pmaxX = 1800
 
-            punitY = "Ohm"
             punitX = "Ohm"
+            punitY = "Ohm"
         ElseIf ts = 107 Then            ' Segnale in tensione
-            pgradoX = 0
-            pgradoY = 0
+            decX = 0
+            decY = 0
 
             pminX = -3000
             pmaxX = 3000
 
-            punitY = "mV"
             punitX = "mV"
+            punitY = "mV"
 
         ElseIf ts = 108 Then            ' Segnale in corrente
-            pgradoX = 0
-            pgradoY = 0
+            decX = 0
+            decY = 0
 
             pminX = -2400
             pmaxX = 2400
 
-            punitY = "uA"
             punitX = "uA"
+            punitY = "uA"
         End If
 
         Dim px() As Single = {}
@@ -899,7 +899,7 @@ Partial Public Class FormProceduraGuidata
         End If
 
         Dim f As frmSensorCustom
-        f = New frmSensorCustom(Me, Inpt_typeK121.SelectedItem, pgradoX, pgradoY, pminX, pmaxX, pminY, pmaxY, punitY, punitX, px, py, pseg, pgrado, visibleCJC, pcjcx, pcjcy, ts)
+        f = New frmSensorCustom(Me, Inpt_typeK121.SelectedItem, decX, decY, pminX, pmaxX, pminY, pmaxY, punitX, punitY, px, py, pseg, pgrado, visibleCJC, pcjcx, pcjcy, ts)
         If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
             saveCfgCustom(f, Inpt_typeK121.SelectedItem, ts)
             checkScalaStato19()
@@ -972,7 +972,7 @@ Partial Public Class FormProceduraGuidata
         Dim fpuntiCJC As String = INI_LEGGI(inifile, s, keyPuntiCJC, "")
         fpuntiCJC = Path.Combine(Path.GetDirectoryName(inifile), fpuntiCJC)
 
-        Dim inpt_type As Integer = CInt(INI_LEGGI(inifile, s, keyType, ""))
+        Dim itype As Integer = CInt(INI_LEGGI(inifile, s, keyType, ""))
 
         Dim cfgarray(56) As String
         cfgarray(0) = String.Format("""{0}"",{1}", s, sv)
@@ -982,7 +982,7 @@ Partial Public Class FormProceduraGuidata
         Dim wd As Integer = f.polys.Count * 256 + f.grado
         ' For example, type 3 with code 103 gives 3*256+103 = 871 = 0367h. Passed first, this
         ' prints as "00203H,00367H".
-        Dim ws As Integer = inpt_type * 256 + sv
+        Dim ws As Integer = itype * 256 + sv
         cfgarray(1) = stampaFloat(wd, ws)
         cfgarray(2) = stampaFloat(f.scalaxmin)
         cfgarray(3) = stampaFloat(f.scalaxmax)
@@ -1038,8 +1038,8 @@ Partial Public Class FormProceduraGuidata
     ''' Writes each word as "0XXXXH", e.g. (1234h, ABCDh) gives "01234H,0ABCDH". A negative Integer
     ''' prints eight hex digits.
     ''' </summary>
-    Private Function stampaFloat(ByVal ws As Integer, ByVal wd As Integer) As String
-        Dim s As String = String.Format("0{0:X4}H,0{1:X4}H", ws, wd)
+    Private Function stampaFloat(ByVal w1 As Integer, ByVal w2 As Integer) As String
+        Dim s As String = String.Format("0{0:X4}H,0{1:X4}H", w1, w2)
         Return s
     End Function
 

@@ -186,88 +186,86 @@ Partial Public Class FormProceduraGuidata
     '****
 
     Private Sub btnLinT121_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnLinT121.Click
-        'Estendi 9.6: uso variabile per type sensore
         Dim sensorType As Integer
         ' SelectedIndex must be a valid index into sensorsValue; -1 (nothing selected) throws.
         sensorType = sensorsValue(Inpt_type.SelectedIndex)
-        'fine estensione 9.6
 
         'target Values per default
-        Dim typeX, typeY As Integer
+        Dim decX, decY As Integer
         ' These are the signed 16-bit limits divided by 10: -32768/10 and 32767/10.
         Dim Ymin As Single = -3276.8
         Dim Ymax As Single = 3276.7
         Dim XMin, Xmax As Single
         Dim UnitY, UnitX As String
 
-        ' A sensor code not listed here leaves typeX, typeY, XMin and Xmax at 0 and both units as
+        ' A sensor code not listed here leaves decX, decY, XMin and Xmax at 0 and both units as
         ' Nothing.
         If sensorType = 100 Then
             'Generico mV/V
-            typeX = 3
-            typeY = 3
+            decX = 3
+            decY = 3
             XMin = -150
             Xmax = 150
             UnitX = "mV"
             UnitY = "mV"
         ElseIf sensorType = 101 Then
             'Generico RTD
-            typeX = 2
-            typeY = 1
+            decX = 2
+            decY = 1
             XMin = 0
             Xmax = 400
             UnitX = "Ohm"
             UnitY = "°C"
         ElseIf sensorType = 102 Then
             'Generico RTD ext
-            typeX = 2
-            typeY = 1
+            decX = 2
+            decY = 1
             XMin = 0
             Xmax = 1800
             UnitX = "Ohm"
             UnitY = "°C"
         ElseIf sensorType = 103 Then
             'Generico Termocoppie
-            typeX = 3
-            typeY = 1
+            decX = 3
+            decY = 1
             XMin = -150
             Xmax = 150
             UnitX = "mV"
             UnitY = "°C"
         ElseIf sensorType = 104 Then
             'Generico Resistivo Lineare %
-            typeX = 2
-            typeY = 2
+            decX = 2
+            decY = 2
             XMin = 0
             Xmax = 100
             UnitX = "%"
             UnitY = "%"
         ElseIf sensorType = 105 Then
             'Generico Resistivo Lineare Ohm
-            typeX = 2
-            typeY = 2
+            decX = 2
+            decY = 2
             XMin = 0
             Xmax = 400
             UnitX = "Ohm"
             UnitY = "Ohm"
         ElseIf sensorType = 106 Then
             'Generico Resistivo Lineare Ohm ext
-            typeX = 2
-            typeY = 2
+            decX = 2
+            decY = 2
             XMin = 0
             Xmax = 1800
             UnitX = "Ohm"
             UnitY = "Ohm"
         ElseIf sensorType = 107 Then
-            typeX = 0
-            typeY = 0
+            decX = 0
+            decY = 0
             XMin = -3000
             Xmax = 3000
             UnitX = "mV"
             UnitY = "mV"
         ElseIf sensorType = 108 Then
-            typeX = 0
-            typeY = 0
+            decX = 0
+            decY = 0
             XMin = -2400
             Xmax = 2400
             UnitX = "uA"
@@ -282,18 +280,15 @@ Partial Public Class FormProceduraGuidata
         Dim ig() As Integer = New Integer() {}
         Dim il As Integer
         Dim ifile As String
-        'estendi 10.4 aggiornamento 007 punto 12)
         ifile = clsINI.INI_LEGGI(inifile, Me.Inpt_type.SelectedItem, keyPunti, "")
         ' The file name from the INI is resolved against the INI's folder. A rooted name is used
         ' as it is.
         ifile = IO.Path.Combine(IO.Path.GetDirectoryName(inifile), ifile)
         loadPunti(ifile, V1, Y1, ig, il)
-        'fine estensione 10.4
         Dim cjcEnable As Boolean = False
         ' CJC points are loaded only for thermocouples, even when no CJC is selected. Other types
         ' pass empty arrays.
         If sensorType = 103 Then
-            'Estendi 11.0.3011
             'legge punti cjc
             ifile = clsINI.INI_LEGGI(inifile, Me.Inpt_type.SelectedItem, keyPuntiCJC, "")
             ifile = IO.Path.Combine(IO.Path.GetDirectoryName(inifile), ifile)
@@ -304,14 +299,13 @@ Partial Public Class FormProceduraGuidata
             Else
                 cjcEnable = True
             End If
-            'fine estensione 11.0.3011
         End If
-        Dim K As frmSensorCustom
-        K = New frmSensorCustom(Me, Inpt_type.SelectedItem, typeX, typeY, XMin, Xmax, Ymin, Ymax, UnitX, UnitY, V1, Y1, ig, il, cjcEnable, cjctmp, cjcmVtmp, sensorType)
+        Dim f As frmSensorCustom
+        f = New frmSensorCustom(Me, Inpt_type.SelectedItem, decX, decY, XMin, Xmax, Ymin, Ymax, UnitX, UnitY, V1, Y1, ig, il, cjcEnable, cjctmp, cjcmVtmp, sensorType)
         ' The configuration is saved and the scale state rechecked only when the editor returns
         ' OK.
-        If K.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            saveCfgCustom(K, Inpt_type.SelectedItem, sensorType)
+        If f.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            saveCfgCustom(f, Inpt_type.SelectedItem, sensorType)
             checkScalaStato10()
         End If
 
