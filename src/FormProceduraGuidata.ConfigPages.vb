@@ -22,7 +22,6 @@ Partial Public Class FormProceduraGuidata
             Dim val As Integer
             Dim i, j As Integer
             Dim t As New ArrayList
-            Dim t2 As New ArrayList
             For i = 0 To sen.Length - 1
                 valstr = INI_LEGGI(inifile, sezSensori, sen(i), "")
                 ' A non-numeric value makes CInt throw. The Catch returns False with the combo
@@ -76,7 +75,6 @@ Partial Public Class FormProceduraGuidata
             Dim val As Integer
             Dim i, j As Integer
             Dim t As New ArrayList
-            Dim t2 As New ArrayList
             For i = 0 To sen.Length - 1
                 valstr = INI_LEGGI(inifile, sezSensoriK121, sen(i), "")
                 val = CInt(valstr)
@@ -747,9 +745,9 @@ Partial Public Class FormProceduraGuidata
         INI_SCRIVI(inifile, sezTags, sn, t)
     End Sub
     Private Sub btnEditTag_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditTag.Click
-        Dim Form As New frmTAG(txtNumSerie.Text, txtTAG.Text)
-        If Form.ShowDialog() = DialogResult.OK Then
-            txtTAG.Text = Form.txtTAG.Text
+        Dim f As New frmTAG(txtNumSerie.Text, txtTAG.Text)
+        If f.ShowDialog() = DialogResult.OK Then
+            txtTAG.Text = f.txtTAG.Text
             modificaTAG(txtNumSerie.Text, txtTAG.Text)
         End If
     End Sub

@@ -25,7 +25,7 @@ Public Class frmOffset
             numOffset.Increment = 0.01D
             numOffset.Minimum = offmin
             numOffset.Maximum = offmax
-            ' Clamped before Value is set, for the same reason.
+            ' Clamped before Value is set, since NumericUpDown.Value throws outside Minimum..Maximum.
             If offset < offmin Then
                 offset = offmin
             End If
